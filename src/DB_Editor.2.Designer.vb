@@ -1,0 +1,60 @@
+Partial Class DB_Editor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NuovoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ApriToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalvaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalvaconnomeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents StampaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnteprimadistampaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EsciToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnnullaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RipristinaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TagliaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopiaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IncollaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SelezionatuttoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PersonalizzaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpzioniToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SommarioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IndiceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CercaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents InformazionisuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FlowLayoutPanel2 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ImportaGruppiDaE2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LinguaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InfoStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ApriStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalvaStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents iconWait1 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblPercProg As System.Windows.Forms.Label
+    Friend WithEvents ImportaSatellitiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents csmCanali_hide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents csmCanali_hide_ON As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents csmCanali_hide_OFF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents csmCanali_lock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents csmCanali_lock_ON As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents csmCanali_lock_OFF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents msFind As System.Windows.Forms.MenuStrip
+    Friend WithEvents ToolStripFindText As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripFind As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripFindDown As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripFindUp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents ImportaSettingsE2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+End Class
