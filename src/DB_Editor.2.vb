@@ -32,7 +32,7 @@ Partial Public Class DB_Editor
         Try
 
             ''lingue
-            Dim lingue As IEnumerable(Of String) = (From el In XElement.Load(Application.StartupPath & "\language.xml").Elements("lang") Select (el.FirstAttribute.Value))
+            Dim lingue As IEnumerable(Of String) = (From el In XElement.Load(Application.StartupPath & "/language.xml").Elements("lang") Select (el.FirstAttribute.Value))
             For Each sFile As String In lingue
                 Dim myItem As New ToolStripMenuItem
                 myItem.Text = sFile
@@ -145,7 +145,7 @@ Partial Public Class DB_Editor
         Dim file = New OpenFileDialog
         ' Every archive is extracted into this fixed folder. Saving packs pathBase again, so it
         ' must already hold the data from the last opened file.
-        pathBase = "C:\ftpTemp\dinobot"
+        pathBase = "C:/ftpTemp/dinobot"
         file.Title = "Open File Dialog"
         file.InitialDirectory = "c:"
         file.Filter = "Tar.gz files (*.tar.gz)|*.tar.gz"

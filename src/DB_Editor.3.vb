@@ -263,9 +263,9 @@ Partial Public Class DB_Editor
             ' the value written.
             Dim valore_input As Integer = IIf(sender.name = "csmCanali_lock_ON", 1, 0)
             For Each item_da_modificare In lLista_canali
-                ' Favourite rows match on name, type and idchannel, so every copy of the channel
+                ' Favourite rows match on name and idchannel, so every copy of the channel
                 ' in every group gets the new lock value.
-                Dim Lista_modifica = tb_lista_canali_preferiti.FindAll(Function(x) ((x.name = item_da_modificare.channel) And (x.type = item_da_modificare.type) And (x.idchannel = item_da_modificare.id)))
+                Dim Lista_modifica = tb_lista_canali_preferiti.FindAll(Function(x) ((x.name = item_da_modificare.channel) And (x.idchannel = item_da_modificare.id)))
                 For Each item_pref In Lista_modifica
                     item_pref.lock = valore_input
                 Next
@@ -286,7 +286,7 @@ Partial Public Class DB_Editor
             ' the value written.
             Dim valore_input As Integer = IIf(sender.name = "csmCanali_hide_ON", 1, 0)
             For Each item_da_modificare In lLista_canali
-                Dim Lista_modifica = tb_lista_canali_preferiti.FindAll(Function(x) ((x.name = item_da_modificare.channel) And (x.type = item_da_modificare.type) And (x.idchannel = item_da_modificare.id)))
+                Dim Lista_modifica = tb_lista_canali_preferiti.FindAll(Function(x) ((x.name = item_da_modificare.channel) And (x.idchannel = item_da_modificare.id)))
                 For Each item_pref In Lista_modifica
                     item_pref.hide = valore_input
                 Next

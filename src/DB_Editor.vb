@@ -16,4 +16,18 @@ Partial Public Class DB_Editor
     'Richiesto da Progettazione Windows Form.
     Private components As System.ComponentModel.IContainer
 
+    ''' <summary>
+    ''' Pannello di attesa durante apertura e salvataggio
+    ''' </summary>
+    Sub DisplayWait(ByVal attesa As Boolean)
+        iconWait1.Visible = attesa
+        If attesa Then iconWait1.BringToFront()
+        iconWait1.Refresh()
+    End Sub
+
+    Private Sub TabelleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TabelleToolStripMenuItem.Click
+        Dim frm As New frnTabella
+        frm.Show()
+    End Sub
+
 End Class

@@ -41,6 +41,7 @@ End Class
 <Serializable()> Public Class Lista_Canali
 
     Public Property id As Integer
+    Public Property idchannel As Integer
     Public Property channel As String
     Public Property freq As String
     Public Property possat As String

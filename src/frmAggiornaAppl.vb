@@ -87,7 +87,7 @@ Public Class frmAggiornaAppl
 
     Public Sub ext_ExtractionFinished()
         Me.Cursor = Cursors.Default
-        Process.Start(System.IO.Path.GetTempPath & "D4K+Editor\AutoUpdate.exe", Application.StartupPath)
+        Process.Start(System.IO.Path.GetTempPath & "D4K+Editor/AutoUpdate.exe", Application.StartupPath)
         End
     End Sub
 

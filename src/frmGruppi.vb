@@ -35,8 +35,8 @@ Public Class frmGruppi
         tb_E2_Trasponder.Clear()
         tb_E2_service.Clear()
         ' The bouquet files are read from the same folder as the chosen lamedb file.
-        Enigma2.ReadLameDB("V4", IO.Path.GetDirectoryName(strFile) + "\")
-        Enigma2.ReadBouquets(IO.Path.GetDirectoryName(strFile) + "\")
+        Enigma2.ReadLameDB("V4", IO.Path.GetDirectoryName(strFile) + "/")
+        Enigma2.ReadBouquets(IO.Path.GetDirectoryName(strFile) + "/")
 
         ' Distinct compares the Key fields by value, so each bouquet appears once even though it
         ' has one row per entry.

@@ -78,11 +78,11 @@ Public Class frmImport
         writeListView(Now.ToString & " Clear tables")
 
         'apro il database
-        pathBase = "C:\ftpTemp\dinobot_base"
+        pathBase = "C:/ftpTemp/dinobot_base"
         writeListView(Now.ToString & " start extraction database")
         ' The archive must be extracted before CaricaDati runs, because CaricaDati reads the scan
         ' files and adapters from the extracted tree and writes into it.
-        ExtractTarGZ(Application.StartupPath & "\tvdata.tar.gz", pathBase)
+        ExtractTarGZ(Application.StartupPath & "/tvdata.tar.gz", pathBase)
         writeListView(Now.ToString & " end extraction database")
         writeListView(Now.ToString & " start import from internet")
         Application.DoEvents()
@@ -243,7 +243,7 @@ Public Class frmImport
         writeListView(Now.ToString & " load tb_channeltags")
         Application.DoEvents()
 
-        Using cn As New SQLiteConnection("Data Source=" & pathBase & "\pineone\psb.db;Version=3;")
+        Using cn As New SQLiteConnection("Data Source=" & pathBase & "/pineone/psb.db;Version=3;")
             '    'apro connesione 
             cn.Open()
             Using transaction = cn.BeginTransaction()
@@ -289,7 +289,7 @@ Public Class frmImport
                         ' with LF line endings only.
                         Dim jsonData = Replace(JsonConvert.SerializeObject(temp_channetags, mysettingretsrt), vbCrLf, vbLf)
 
-                        System.IO.File.WriteAllText(pathBase & "\tvheadend\channeltags\" & tb.id.ToString, jsonData, codifica)
+                        System.IO.File.WriteAllText(pathBase & "/tvheadend/channeltags/" & tb.id.ToString, jsonData, codifica)
 
                     End If
 
@@ -311,7 +311,7 @@ Public Class frmImport
                                     Order By tb_serv.Pos, tb_serv.Frequence
 
         'service  & dvbtransports
-        Using cn As New SQLiteConnection("Data Source=" & pathBase & "\pineone\psb.db;Version=3;")
+        Using cn As New SQLiteConnection("Data Source=" & pathBase & "/pineone/psb.db;Version=3;")
             '    'apro connesione 
             cn.Open()
             Using transaction = cn.BeginTransaction()
@@ -419,7 +419,7 @@ Public Class frmImport
                             Dim jsonData = JsonConvert.SerializeObject(o_mux_dtt, Settingretsrt)
                             jsonData = Replace(multiple_to_Stream(jsonData), vbCrLf, vbLf)
                             mux_path = dvbadapterDTT & o_mux_dtt.frequency.ToString
-                            System.IO.File.WriteAllText(pathBase & "\tvheadend\dvbmuxes\" & dvbadapterDTT & "\" & mux_path, jsonData, codifica)
+                            System.IO.File.WriteAllText(pathBase & "/tvheadend/dvbmuxes/" & dvbadapterDTT & "/" & mux_path, jsonData, codifica)
 
                         Else
                             ' Pol becomes part of the mux file name. A value with characters that
@@ -467,7 +467,7 @@ Public Class frmImport
                             ' give "X11766000_H_satconf_2". This name is also the transport folder
                             ' for every service on the mux.
                             satconf_path = dvbadapterSAT & o_mux_sat.frequency.ToString & "_" & tb.Pol & "_satconf_" & o_mux_sat.satconf
-                            System.IO.File.WriteAllText(pathBase & "\tvheadend\dvbmuxes\" & dvbadapterSAT & "\" & satconf_path, jsonData, codifica)
+                            System.IO.File.WriteAllText(pathBase & "/tvheadend/dvbmuxes/" & dvbadapterSAT & "/" & satconf_path, jsonData, codifica)
 
                         End If
                         'imposto frequenza vecchia equale a nuova
@@ -531,10 +531,10 @@ Public Class frmImport
                         Dim jsonData3 = JsonConvert.SerializeObject(o_trs_dtt, Settingretsrt3)
                         jsonData3 = Replace(multiple_to_Stream(jsonData3), vbCrLf, vbLf)
 
-                        System.IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbtransports\" & mux_path)
+                        System.IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbtransports/" & mux_path)
                         ' The transport file name ends with the service id as four hex digits. For
                         ' example, SID 3401 gives "_0D49".
-                        System.IO.File.WriteAllText(pathBase & "\tvheadend\dvbtransports\" & mux_path & "\" & mux_path & "_" & o_trs_dtt.service_id.ToString("X4"), jsonData3, codifica)
+                        System.IO.File.WriteAllText(pathBase & "/tvheadend/dvbtransports/" & mux_path & "/" & mux_path & "_" & o_trs_dtt.service_id.ToString("X4"), jsonData3, codifica)
 
                     Else
                         'creo tb_dvbtransports_sat
@@ -583,8 +583,8 @@ Public Class frmImport
                         Settingretsrt2.Formatting = Formatting.Indented
                         Dim jsonData2 = JsonConvert.SerializeObject(o_trs_sat, Settingretsrt2)
                         jsonData2 = Replace(multiple_to_Stream(jsonData2), vbCrLf, vbLf)
-                        System.IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbtransports\" & satconf_path)
-                        System.IO.File.WriteAllText(pathBase & "\tvheadend\dvbtransports\" & satconf_path & "\" & satconf_path & "_" & o_trs_sat.service_id.ToString("X4"), jsonData2, codifica)
+                        System.IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbtransports/" & satconf_path)
+                        System.IO.File.WriteAllText(pathBase & "/tvheadend/dvbtransports/" & satconf_path & "/" & satconf_path & "_" & o_trs_sat.service_id.ToString("X4"), jsonData2, codifica)
 
                     End If
 
@@ -655,7 +655,7 @@ Public Class frmImport
                     SettingrechService.Formatting = Formatting.Indented
 
                     Dim jsonData4 = Replace(JsonConvert.SerializeObject(o_chaneltemp, SettingrechService), vbCrLf, vbLf)
-                    System.IO.File.WriteAllText(pathBase & "\tvheadend\channels\" & index_trs.ToString, jsonData4, codifica)
+                    System.IO.File.WriteAllText(pathBase & "/tvheadend/channels/" & index_trs.ToString, jsonData4, codifica)
 
                     'service
                     cmdserv.Parameters("@number").Value = index_trs
@@ -727,7 +727,7 @@ Public Class frmImport
             jsonData = Replace(jsonData, vbCrLf, vbLf)
             ' VB identifiers cannot start with a digit, so the property is declared as _22khz and
             ' renamed in the written JSON.
-            System.IO.File.WriteAllText(pathBase & "\tvheadend\dvbsatconf\" & dvbadapterSAT & "\" & o_dvbsatconf.id.ToString, Replace(jsonData, "_22khz", "22khz"), codifica)
+            System.IO.File.WriteAllText(pathBase & "/tvheadend/dvbsatconf/" & dvbadapterSAT & "/" & o_dvbsatconf.id.ToString, Replace(jsonData, "_22khz", "22khz"), codifica)
         Next
 
 
@@ -872,7 +872,7 @@ Public Class frmImport
 
     Private Sub CaricaSat()
         Dim temp_position As Integer
-        For Each foundFile As String In My.Computer.FileSystem.GetFiles(pathBase & "\tvheadend\data\dvb-scan\dvb-s")
+        For Each foundFile As String In My.Computer.FileSystem.GetFiles(pathBase & "/tvheadend/data/dvb-scan/dvb-s")
             Dim reader As New IO.StreamReader(foundFile)
             While Not reader.EndOfStream
                 Dim values() As String = Split(reader.ReadLine, " ")
@@ -914,7 +914,7 @@ Public Class frmImport
 
 
     Private Sub CercaAdapter()
-        For Each foundFile As String In My.Computer.FileSystem.GetFiles(pathBase & "\tvheadend\dvbadapters")
+        For Each foundFile As String In My.Computer.FileSystem.GetFiles(pathBase & "/tvheadend/dvbadapters")
             tb_dvbadapters.Add(JsonConvert.DeserializeObject(Of dvbadapters)(IO.File.ReadAllText(foundFile)))
             tb_dvbadapters(tb_dvbadapters.Count - 1).displayname = IO.Path.GetFileName(foundFile)
             If tb_dvbadapters(tb_dvbadapters.Count - 1).type = "DVB-S" Then
@@ -937,11 +937,11 @@ Public Class frmImport
     End Sub
 
     Private Sub CreaCartelle()
-        System.IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbmuxes\" & dvbadapterDTT)
-        System.IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbmuxes\" & dvbadapterSAT)
-        System.IO.Directory.CreateDirectory(pathBase & "\tvheadend\channels")
-        System.IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbsatconf\" & dvbadapterSAT)
-        System.IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbtransports")
+        System.IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbmuxes/" & dvbadapterDTT)
+        System.IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbmuxes/" & dvbadapterSAT)
+        System.IO.Directory.CreateDirectory(pathBase & "/tvheadend/channels")
+        System.IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbsatconf/" & dvbadapterSAT)
+        System.IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbtransports")
     End Sub
 
     Private Function descrPOL(ByVal valore As String) As String

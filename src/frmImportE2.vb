@@ -76,19 +76,19 @@ Public Class frmImportE2
         tb_E2_preferiti.Clear()
         tb_E2_Trasponder.Clear()
         tb_E2_service.Clear()
-        Call Enigma2.ReadLameDB("V4", IO.Path.GetDirectoryName(file_selezionato) & "\")
+        Call Enigma2.ReadLameDB("V4", IO.Path.GetDirectoryName(file_selezionato) & "/")
         ' Bouquet files are read from the same folder as the chosen lamedb.
-        Call Enigma2.ReadBouquets(IO.Path.GetDirectoryName(file_selezionato) & "\")
+        Call Enigma2.ReadBouquets(IO.Path.GetDirectoryName(file_selezionato) & "/")
         Me.Cursor = Cursors.WaitCursor
         Call Module1.PulisciTabelle()
         lbinfo.Items.Add(Now.ToString & " Clear tables")
 
         '-----------------------------------------
         'apre dbase di base
-        pathBase = "C:\ftpTemp\dinobot_base"
+        pathBase = "C:/ftpTemp/dinobot_base"
         lbinfo.Items.Add(Now.ToString & " start extraction database")
         ' All later files and the database are written under the extracted base in pathBase.
-        ExtractTarGZ(Application.StartupPath & "\tvdata.tar.gz", pathBase)
+        ExtractTarGZ(Application.StartupPath & "/tvdata.tar.gz", pathBase)
         lbinfo.Items.Add(Now.ToString & " end extraction database")
 
         'message ----------------------------
@@ -208,7 +208,7 @@ Public Class frmImportE2
         Application.DoEvents()
 
         'create file channeltags
-        Using connection = New SQLiteConnection("Data Source=" & pathBase & "\pineone\psb.db;Version=3;")
+        Using connection = New SQLiteConnection("Data Source=" & pathBase & "/pineone/psb.db;Version=3;")
             connection.Open()
             Using transaction = connection.BeginTransaction()
                 Dim commd As SQLiteCommand = connection.CreateCommand
@@ -253,7 +253,7 @@ Public Class frmImportE2
                         ' LF-only line endings.
                         Dim output As String = Replace(JsonConvert.SerializeObject(channeltags, settings), vbCrLf, vbLf)
 
-                        IO.File.WriteAllText(Module1.pathBase & "\tvheadend\channeltags\" & tag.id.ToString(), output, codifica)
+                        IO.File.WriteAllText(Module1.pathBase & "/tvheadend/channeltags/" & tag.id.ToString(), output, codifica)
                     End If
                 Next
                 ' Rows commit together; leaving the Using without Commit rolls them back. Tag
@@ -271,7 +271,7 @@ Public Class frmImportE2
         Dim tb_serv_sort = From tb_serv In tb_importchannel
                            Order By tb_serv.Pos, tb_serv.Frequence
 
-        Using connection = New SQLiteConnection("Data Source=" & pathBase & "\pineone\psb.db;Version=3;")
+        Using connection = New SQLiteConnection("Data Source=" & pathBase & "/pineone/psb.db;Version=3;")
             connection.Open()
             Using transaction = connection.BeginTransaction()
                 Dim commd1 As SQLiteCommand = connection.CreateCommand
@@ -356,7 +356,7 @@ Public Class frmImportE2
                             ' in dvbmuxesdtt as the transport folder for the rows that follow on
                             ' this mux.
                             dvbmuxesdtt = dvbadapterDTT & dvbmuxes_dtt_.frequency.ToString()
-                            IO.File.WriteAllText(Module1.pathBase & "\tvheadend\dvbmuxes\" & dvbadapterDTT & "\" & dvbmuxesdtt, output_dtt, codifica)
+                            IO.File.WriteAllText(Module1.pathBase & "/tvheadend/dvbmuxes/" & dvbadapterDTT & "/" & dvbmuxesdtt, output_dtt, codifica)
 
                         Else
                             ' Rows on a position whose description is empty are skipped entirely:
@@ -403,7 +403,7 @@ Public Class frmImportE2
                             ' the adapter name followed by "11767000_H_satconf_2". The same name
                             ' is reused as the transport folder for the following rows.
                             dvbmuxes = dvbadapterSAT & dvbmuxes_sat_.frequency.ToString & "_" & tb_serv.Pol & "_satconf_" & dvbmuxes_sat_.satconf
-                            IO.File.WriteAllText(Module1.pathBase & "\tvheadend\dvbmuxes\" & dvbadapterSAT & "\" & dvbmuxes, output_sat, codifica)
+                            IO.File.WriteAllText(Module1.pathBase & "/tvheadend/dvbmuxes/" & dvbadapterSAT & "/" & dvbmuxes, output_sat, codifica)
                         End If
                         freq_E2 = tb_serv.Frequence
                     End If
@@ -470,10 +470,10 @@ Public Class frmImportE2
                         output_dtt1 = Replace(multiple_to_Stream(output_dtt1), vbCrLf, vbLf)
                         ' CreateDirectory does nothing if the folder exists, so it is safe to call
                         ' for every service on the same mux.
-                        IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbtransports\" & dvbmuxesdtt)
+                        IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbtransports/" & dvbmuxesdtt)
                         ' File name is the mux name plus the service id as four hex digits, e.g.
                         ' SID 255 gives "..._00FF".
-                        IO.File.WriteAllText(pathBase & "\tvheadend\dvbtransports\" & dvbmuxesdtt & "\" & dvbmuxesdtt & "_" & dvbtransports_dtt_.service_id.ToString("X4"), output_dtt1, codifica)
+                        IO.File.WriteAllText(pathBase & "/tvheadend/dvbtransports/" & dvbmuxesdtt & "/" & dvbmuxesdtt & "_" & dvbtransports_dtt_.service_id.ToString("X4"), output_dtt1, codifica)
 
                     Else
                         'trasponder
@@ -530,9 +530,9 @@ Public Class frmImportE2
                         settings_sat1.Formatting = Formatting.Indented
                         Dim output_sat1 As String = JsonConvert.SerializeObject(dvbtransports_sat_, settings_sat1)
                         output_sat1 = Replace(multiple_to_Stream(output_sat1), vbCrLf, vbLf)
-                        IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbtransports\" & dvbmuxes)
+                        IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbtransports/" & dvbmuxes)
 
-                        IO.File.WriteAllText(pathBase & "\tvheadend\dvbtransports\" & dvbmuxes & "\" & dvbmuxes & "_" & dvbtransports_sat_.service_id.ToString("X4"), output_sat1, codifica)
+                        IO.File.WriteAllText(pathBase & "/tvheadend/dvbtransports/" & dvbmuxes & "/" & dvbmuxes & "_" & dvbtransports_sat_.service_id.ToString("X4"), output_sat1, codifica)
                     End If
                     'create channel
                     id_service += 1
@@ -610,7 +610,7 @@ Public Class frmImportE2
                     settings_ch.Formatting = Formatting.Indented
                     Dim output_ch As String = Replace(JsonConvert.SerializeObject(channels, settings_ch), vbCrLf, vbLf)
 
-                    IO.File.WriteAllText(pathBase & "\tvheadend\channels\" & id_service.ToString(), output_ch, codifica)
+                    IO.File.WriteAllText(pathBase & "/tvheadend/channels/" & id_service.ToString(), output_ch, codifica)
 
                     'inserisce in servizi ipaytv
                     commd2.Parameters("@number").Value = id_service
@@ -681,7 +681,7 @@ Public Class frmImportE2
             ' VB identifiers cannot start with a digit, so the property is declared as _22khz and
             ' renamed in the text. The replace applies to every "_22khz" in the JSON, including
             ' inside satellite names.
-            IO.File.WriteAllText(pathBase & "\tvheadend\dvbsatconf\" & dvbadapterSAT & "\" & channeltags_grp.id.ToString(), Replace(output_sat, "_22khz", "22khz"), codifica)
+            IO.File.WriteAllText(pathBase & "/tvheadend/dvbsatconf/" & dvbadapterSAT & "/" & channeltags_grp.id.ToString(), Replace(output_sat, "_22khz", "22khz"), codifica)
 
         Next
 
@@ -901,7 +901,7 @@ Public Class frmImportE2
 
         Dim satnum As Integer
 
-        For Each File As String In My.Computer.FileSystem.GetFiles(pathBase & "\tvheadend\data\dvb-scan\dvb-s")
+        For Each File As String In My.Computer.FileSystem.GetFiles(pathBase & "/tvheadend/data/dvb-scan/dvb-s")
             Dim sr As New StreamReader(File)
 
             While Not sr.EndOfStream
@@ -956,7 +956,7 @@ Public Class frmImportE2
     ''' the satellite and DTT adapters.
     ''' </summary>
     Private Sub CercaAdapter()
-        For Each File As String In My.Computer.FileSystem.GetFiles(pathBase & "\tvheadend\dvbadapters")
+        For Each File As String In My.Computer.FileSystem.GetFiles(pathBase & "/tvheadend/dvbadapters")
             tb_dvbadapters.Add(JsonConvert.DeserializeObject(Of dvbadapters)(IO.File.ReadAllText(File)))
             tb_dvbadapters(tb_dvbadapters.Count - 1).displayname = IO.Path.GetFileName(File)
 
@@ -978,11 +978,11 @@ Public Class frmImportE2
     End Sub
 
     Private Sub CreaCartelle()
-        IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbmuxes\" & dvbadapterDTT)
-        IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbmuxes\" & dvbadapterSAT)
-        IO.Directory.CreateDirectory(pathBase & "\tvheadend\channels")
-        IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbsatconf\" & dvbadapterSAT)
-        IO.Directory.CreateDirectory(pathBase & "\tvheadend\dvbtransports")
+        IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbmuxes/" & dvbadapterDTT)
+        IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbmuxes/" & dvbadapterSAT)
+        IO.Directory.CreateDirectory(pathBase & "/tvheadend/channels")
+        IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbsatconf/" & dvbadapterSAT)
+        IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbtransports")
     End Sub
 
     ''' <summary>
