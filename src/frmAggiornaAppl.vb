@@ -92,6 +92,6 @@ Public Class frmAggiornaAppl
     End Sub
 
     Private Sub btAnnulla_Click(sender As Object, e As EventArgs) Handles btAnnulla.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

@@ -27,7 +27,7 @@ Public Class frmGruppi
             strFile = dlgFile.FileName
         Else
             ' Cancelling the file choice closes the form before anything is read.
-            Dispose()
+            Close()
             Exit Sub
         End If
         ' The tables are cleared so that a second run does not mix with data read earlier.
@@ -55,7 +55,7 @@ Public Class frmGruppi
 
 
     Private Sub btAnnulla_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btAnnulla.Click
-        Dispose()
+        Close()
     End Sub
 
     Private Sub btImporta_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btImporta.Click

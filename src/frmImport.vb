@@ -34,14 +34,15 @@ Public Class frmImport
                 lvSaltelliti.Items.Add(values(1), values(0))
             End If
         End While
+        streamReader1.Close()
 
         lvSaltelliti.CheckBoxes = True
 
     End Sub
 
     Private Sub btAnnulla_Click(sender As Object, e As EventArgs) Handles btAnnulla.Click
-        ' Dispose closes the form without setting a dialog result.
-        Me.Dispose()
+        ' Close ends the dialog; the caller disposes it after ShowDialog.
+        Me.Close()
     End Sub
 
 
@@ -66,6 +67,7 @@ Public Class frmImport
                 Dim streamReader1 As New IO.StreamReader(textReader.OpenRead(pathimage))
 
                 ReadFile(streamReader1, numrec)
+                streamReader1.Close()
                 writeListView(Now.ToString + " " + item.text + " rec: " + numrec.ToString)
                 Application.DoEvents()
             End If

@@ -63,7 +63,7 @@ Public Class frmImportE2
         ' Call the ShowDialog method to show the dialog box.
         If lamdedb.ShowDialog() <> DialogResult.OK Then
             ' Cancelling the file dialog closes the import window.
-            Me.Dispose()
+            Me.Close()
             Exit Sub
         End If
         ' Process input if the user clicked OK.
@@ -1008,6 +1008,6 @@ Public Class frmImportE2
     End Sub
 
     Private Sub btChiudi_Click(sender As Object, e As EventArgs) Handles btChiudi.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class
