@@ -179,7 +179,7 @@ Partial Public Class DB_Editor
                     If Not (rispostaS = MsgBoxResult.No) Then
                         ' Groups are looked up by id, so a rename does not affect deletion.
                         tb_lista_gruppi_preferiti.RemoveAt(tb_lista_gruppi_preferiti.FindIndex(Function(x) (x.id = ogg.id)))
-                        tb_lista_canali_preferiti.RemoveAll(Function(x) (x.type = ogg.id))
+                        tb_lista_canali_preferiti.RemoveAll(Function(x) (x.idgroup = ogg.id))
                     End If
                 End If
             Next
@@ -305,7 +305,7 @@ Partial Public Class DB_Editor
                 Exit Sub
             End If
             For Each item_da_cancellare In lLista_canali
-                Dim l_index_item = tb_lista_canali_preferiti.FindIndex(Function(x) (x = item_da_cancellare))
+                Dim l_index_item = tb_lista_canali_preferiti.FindIndex(Function(x) (x Is item_da_cancellare))
                 tb_lista_canali_preferiti.RemoveAt(l_index_item)
             Next
             objPreferiti.SetObjects(tb_lista_canali_preferiti)

@@ -52,8 +52,8 @@ Partial Public Class DB_Editor
 
 
         If flag_canali_pref_Taglia Then
-            For Each ch In appTmp_Preferiti
-                Dim ind_ch As Integer = tb_lista_canali_preferiti.FindIndex(Function(item) item.id = ch.id)
+            For Each ch In buffer_riga
+                Dim ind_ch As Integer = tb_lista_canali_preferiti.FindIndex(Function(item) item Is ch)
                 tb_lista_canali_preferiti.RemoveAt(ind_ch)
             Next
         End If

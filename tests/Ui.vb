@@ -43,7 +43,13 @@ Public Module Ui
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Visible AndAlso f.Modal AndAlso answered.Add(f) Then
                 Dim action = answers.Dequeue()
-                f.BeginInvoke(Sub() action(f))
+                f.BeginInvoke(Sub()
+                                  Try
+                                      action(f)
+                                  Catch ex As Exception
+                                      Console.Error.WriteLine(ex)
+                                  End Try
+                              End Sub)
                 Return
             End If
         Next
@@ -83,7 +89,11 @@ Public Module Ui
     ''' <summary>The program's main window (its default instance, as the program uses it).</summary>
     Public ReadOnly Property Main As Global.DB_Editor.DB_Editor
         Get
-            Return Run(Function() Global.DB_Editor.My.MyProject.Forms.DB_Editor)
+            Return Run(Function()
+                           Dim form = Global.DB_Editor.My.MyProject.Forms.DB_Editor
+                           If Not form.Visible Then form.Show()
+                           Return form
+                       End Function)
         End Get
     End Property
 
