@@ -76,6 +76,7 @@ Public Class frmImportE2
         tb_E2_preferiti.Clear()
         tb_E2_Trasponder.Clear()
         tb_E2_service.Clear()
+        tb_importchannel.Clear()
         Call Enigma2.ReadLameDB("V4", IO.Path.GetDirectoryName(file_selezionato) & "/")
         ' Bouquet files are read from the same folder as the chosen lamedb.
         Call Enigma2.ReadBouquets(IO.Path.GetDirectoryName(file_selezionato) & "/")

@@ -37,10 +37,10 @@ Public Module Ui
         ready.Wait()
     End Sub
 
-    ''' <summary>The next modal window that shows gets the next answer.</summary>
+    ''' <summary>The newest modal window that shows gets the next answer.</summary>
     Private Sub Answer(sender As Object, e As EventArgs)
         If answers.Count = 0 Then Return
-        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+        For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             If f.Visible AndAlso f.Modal AndAlso answered.Add(f) Then
                 Dim action = answers.Dequeue()
                 f.BeginInvoke(Sub()
@@ -71,9 +71,10 @@ Public Module Ui
                                             failure = ex
                                         End Try
                                     End Sub)
-        If Not done.AsyncWaitHandle.WaitOne(120000) Then Throw New TimeoutException("the window did not return")
+        Dim finished = done.AsyncWaitHandle.WaitOne(120000)
         Dim left = answers.Count
         answers.Clear()
+        If Not finished Then Throw New TimeoutException("the window did not return")
         If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
         Assert.True(left = 0, left & " expected dialog(s) did not show")
         Return result
