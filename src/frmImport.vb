@@ -21,7 +21,15 @@ Public Class frmImport
     Private Sub frmImport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim pathimage As String = "http://satlists.example/dati/Satellitiking.txt"
         Dim textReader As New WebClient()
-        Dim streamReader1 As New IO.StreamReader(textReader.OpenRead(pathimage))
+        Dim streamReader1 As IO.StreamReader
+        Try
+            streamReader1 = New IO.StreamReader(textReader.OpenRead(pathimage))
+        Catch ex As Exception
+            ' Without the list server the window shows the error and closes.
+            MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error")
+            Me.Close()
+            Exit Sub
+        End Try
         Dim ogroup As String = ""
 
         While streamReader1.EndOfStream = False
