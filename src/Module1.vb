@@ -189,6 +189,11 @@ Module Module1
         Return If(canale Is Nothing, 0, canale.id)
     End Function
 
+    ''' <summary>La coppia mux+transport (satellite o terrestre) del canale; Nothing se non c'e'.</summary>
+    Private Function MuxTransport(idcanale As Integer) As Object
+        Return If(CObj(tb_dvbmuxes_dvbtransports_sat.Find(Function(p) p.id = idcanale)), tb_dvbmuxes_dvbtransports_dtt.Find(Function(p) p.id = idcanale))
+    End Function
+
     ''' <summary>Legge gruppi e preferiti da pineone/psb.db.</summary>
     Public Sub ReadDB()
         Using cn As New SQLiteConnection("Data Source=" & Cartella("pineone", "psb.db") & ";Version=3;")
@@ -218,16 +223,11 @@ Module Module1
                 preferito.lock = canale.lock
                 preferito.hide = canale.hide
             End If
-            Dim sat = tb_dvbmuxes_dvbtransports_sat.Find(Function(p) p.id = fav.number)
-            Dim dtt = tb_dvbmuxes_dvbtransports_dtt.Find(Function(p) p.id = fav.number)
-            If sat IsNot Nothing Then
-                preferito.stype = sat.dvbtransports.stype
-                preferito.scramble = sat.dvbtransports.scrambled
-                preferito.delivery_system = sat.dvbmuxes.delivery_system
-            ElseIf dtt IsNot Nothing Then
-                preferito.stype = dtt.dvbtransports.stype
-                preferito.scramble = dtt.dvbtransports.scrambled
-                preferito.delivery_system = dtt.dvbmuxes.delivery_system
+            Dim coppia = MuxTransport(fav.number)
+            If coppia IsNot Nothing Then
+                preferito.stype = coppia.dvbtransports.stype
+                preferito.scramble = coppia.dvbtransports.scrambled
+                preferito.delivery_system = coppia.dvbmuxes.delivery_system
             End If
             tb_lista_canali_preferiti.Add(preferito)
         Next
@@ -237,22 +237,14 @@ Module Module1
     Public Sub CaricaTabelle()
         For Each canale In tb_channels
             Dim riga As New Lista_Canali With {.id = canale.id, .idchannel = canale.id, .channel = canale.name, .hide = canale.hide, .lock = canale.lock}
-            Dim sat = tb_dvbmuxes_dvbtransports_sat.Find(Function(p) p.id = canale.id)
-            Dim dtt = tb_dvbmuxes_dvbtransports_dtt.Find(Function(p) p.id = canale.id)
-            If sat IsNot Nothing Then
-                riga.freq = sat.dvbmuxes.frequency.ToString
-                riga.possat = sat.dvbmuxes.netconfs
-                riga.stype = sat.dvbtransports.stype
-                riga.scramble = sat.dvbtransports.scrambled
-                riga.delivery_system = sat.dvbmuxes.delivery_system
-                riga.sid = sat.dvbtransports.service_id
-            ElseIf dtt IsNot Nothing Then
-                riga.freq = dtt.dvbmuxes.frequency.ToString
-                riga.possat = dtt.dvbmuxes.netconfs
-                riga.stype = dtt.dvbtransports.stype
-                riga.scramble = dtt.dvbtransports.scrambled
-                riga.delivery_system = dtt.dvbmuxes.delivery_system
-                riga.sid = dtt.dvbtransports.service_id
+            Dim coppia = MuxTransport(canale.id)
+            If coppia IsNot Nothing Then
+                riga.freq = coppia.dvbmuxes.frequency.ToString
+                riga.possat = coppia.dvbmuxes.netconfs
+                riga.stype = coppia.dvbtransports.stype
+                riga.scramble = coppia.dvbtransports.scrambled
+                riga.delivery_system = coppia.dvbmuxes.delivery_system
+                riga.sid = coppia.dvbtransports.service_id
             End If
             tb_Lista_Canali.Add(riga)
         Next
