@@ -159,8 +159,9 @@ Module Module1
             id_mux += 1
             Dim cartella_trs = Cartella("tvheadend", "dvbtransports", Path.GetFileName(f))
             Dim transports = If(Directory.Exists(cartella_trs), Directory.GetFiles(cartella_trs).OrderBy(Function(x) x).ToArray(), New String() {})
-            If JsonConvert.DeserializeObject(Of dvbmuxes_dtt)(json).delivery_system.Contains("DVBT") Then
-                Dim mux = JsonConvert.DeserializeObject(Of dvbmuxes_dtt)(json)
+            Dim mux_dtt = JsonConvert.DeserializeObject(Of dvbmuxes_dtt)(json)
+            If mux_dtt.delivery_system.Contains("DVBT") Then
+                Dim mux = mux_dtt
                 mux.id = id_mux
                 tb_dvbmuxes_dtt.Add(mux)
                 For Each t In transports
