@@ -930,16 +930,16 @@ Public Class frmImport
             If tb_dvbadapters(tb_dvbadapters.Count - 1).type = "DVB-S" Then
                 ' Only the first DVB-S adapter is used, and only the first DVB-T adapter with a
                 ' non-zero fesystem. The adapter number is the first run of digits in the file's
-                ' path.
+                ' name.
                 If dvbadapterSAT = "" Then
                     dvbadapterSAT = IO.Path.GetFileName(foundFile)
-                    dvbadapterSATnum = CInt(System.Text.RegularExpressions.Regex.Matches(Trim(foundFile), "[0-9]+", System.Text.RegularExpressions.RegexOptions.IgnoreCase).Item(0).Value)
+                    dvbadapterSATnum = CInt(System.Text.RegularExpressions.Regex.Matches(Trim(IO.Path.GetFileName(foundFile)), "[0-9]+", System.Text.RegularExpressions.RegexOptions.IgnoreCase).Item(0).Value)
                 End If
             End If
             If tb_dvbadapters(tb_dvbadapters.Count - 1).type = "DVB-T" And tb_dvbadapters(tb_dvbadapters.Count - 1).fesystem Then
                 If dvbadapterDTT = "" Then
                     dvbadapterDTT = IO.Path.GetFileName(foundFile)
-                    dvbadapterDTTnum = CInt(System.Text.RegularExpressions.Regex.Matches(Trim(foundFile), "[0-9]+", System.Text.RegularExpressions.RegexOptions.IgnoreCase).Item(0).Value)
+                    dvbadapterDTTnum = CInt(System.Text.RegularExpressions.Regex.Matches(Trim(IO.Path.GetFileName(foundFile)), "[0-9]+", System.Text.RegularExpressions.RegexOptions.IgnoreCase).Item(0).Value)
                 End If
             End If
         Next

@@ -966,14 +966,13 @@ Public Class frmImportE2
                 ' with a non-zero fesystem is used.
                 If dvbadapterSAT = "" Then
                     dvbadapterSAT = IO.Path.GetFileName(File)
-                    ' Takes the first run of digits in the full path. The pathBase set in
-                    ' btImporta_Click contains none, so the number comes from the file name.
-                    dvbadapterSATnum = System.Text.RegularExpressions.Regex.Matches(Trim(File), "[0-9]+", System.Text.RegularExpressions.RegexOptions.IgnoreCase)(0).Value
+                    ' Takes the first run of digits in the file name.
+                    dvbadapterSATnum = System.Text.RegularExpressions.Regex.Matches(Trim(IO.Path.GetFileName(File)), "[0-9]+", System.Text.RegularExpressions.RegexOptions.IgnoreCase)(0).Value
                 End If
             End If
             If tb_dvbadapters(tb_dvbadapters.Count - 1).type = "DVB-T" And tb_dvbadapters(tb_dvbadapters.Count - 1).fesystem <> 0 AndAlso dvbadapterDTT = "" Then
                 dvbadapterDTT = IO.Path.GetFileName(File)
-                dvbadapterDTTnum = System.Text.RegularExpressions.Regex.Matches(Trim(File), "[0-9]+", System.Text.RegularExpressions.RegexOptions.IgnoreCase)(0).Value
+                dvbadapterDTTnum = System.Text.RegularExpressions.Regex.Matches(Trim(IO.Path.GetFileName(File)), "[0-9]+", System.Text.RegularExpressions.RegexOptions.IgnoreCase)(0).Value
             End If
         Next
     End Sub

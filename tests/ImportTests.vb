@@ -6,6 +6,11 @@ Public Class ImportTests
         Return tb_lista_canali_preferiti.Where(Function(p) p.idgroup = id).Select(Function(p) p.name).ToArray()
     End Function
 
+    ''' <summary>The adapter numbers written in the imported muxes of one adapter's folder.</summary>
+    Private Shared Function AdapterNumbers(adapter As String) As Integer()
+        Return Directory.GetFiles(pathBase & "/tvheadend/dvbmuxes/" & adapter).Select(Function(f) CInt(Newtonsoft.Json.Linq.JObject.Parse(File.ReadAllText(f))("adapternum"))).Distinct().ToArray()
+    End Function
+
     <Fact>
     Public Sub Enigma2_bouquets_become_groups_of_the_open_database()
         OpenSample()
@@ -46,6 +51,8 @@ Public Class ImportTests
         Assert.Equal({"Hotbird-13.0E", "Astra-19.2E", "it-All"}, tb_Lista_Canali.Select(Function(c) c.possat).Distinct().ToArray())
         Assert.Equal({"Das Erste HD", "Rai 1 HD", "Rai 1"}, Favourites("Preferiti TV"))
         Assert.Contains("channel not imported : SID=65535 NID=1 TID=1093  unknow", log)
+        Assert.Equal({0}, AdapterNumbers("adapter0"))
+        Assert.Equal({1}, AdapterNumbers("adapter1"))
         Run(Sub()
                 Dim dtt = Main.objListaCanali.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Rai 1")
                 Assert.Equal(Drawing.Color.Blue, dtt.ForeColor)
@@ -73,6 +80,7 @@ Public Class ImportTests
         Assert.Equal(9, tb_Lista_Canali.Count)
         Assert.Equal({"7", "2"}, Run(Function() {Main.tsslTV.Text, Main.tsslRadio.Text}))
         Assert.Equal(27, tb_lista_canali_preferiti.Count)
+        Assert.Equal({0}, AdapterNumbers("adapter0"))
         Run(Sub() Main.ApriStripMenuItem.PerformClick(), Enter(packed))
         Assert.Equal(9, tb_Lista_Canali.Count)
         Assert.Equal(16, tb_lista_gruppi_preferiti.Count)
