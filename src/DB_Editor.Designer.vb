@@ -193,6 +193,7 @@ Partial Class DB_Editor
         Me.msFind.Text = "msFind"
         Me.ToolStripFindText.Name = "ToolStripFindText"
         Me.ToolStripFindText.Size = New System.Drawing.Size(200, 23)
+        Me.ToolStripFindText.TextBox.MinimumSize = New System.Drawing.Size(200, 0)
         Me.ToolStripFind.Name = "ToolStripFind"
         Me.ToolStripFind.Text = "Cerca"
         Me.ToolStripFindDown.Name = "ToolStripFindDown"

@@ -159,6 +159,8 @@ Public Class DatabaseTests
         Run(Sub()
                 form.csmCanali_Cerca.PerformClick()
                 Assert.True(form.msFind.Visible)
+                Application.DoEvents()
+                Assert.Equal(200, form.ToolStripFindText.TextBox.Width)
                 form.ToolStripFindText.Text = "zdf"
                 form.ToolStripFindDown.PerformClick()
                 Assert.Equal("ZDF", form.objListaCanali.SelectedObject.channel)
