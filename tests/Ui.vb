@@ -35,6 +35,11 @@ Public Module Ui
         thread.IsBackground = True
         thread.Start()
         ready.Wait()
+        ' Ends the UI thread before the runtime aborts it in the middle of a paint (exit code 1).
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                            host.Invoke(New Action(AddressOf Application.ExitThread))
+                                                            thread.Join(5000)
+                                                        End Sub
     End Sub
 
     ''' <summary>The newest modal window that shows gets the next answer.</summary>
