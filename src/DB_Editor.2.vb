@@ -238,6 +238,7 @@ Partial Public Class DB_Editor
     Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles InfoStripMenuItem.Click
         Dim frm As New frmInfo
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Dim SerachRow As Integer = 0

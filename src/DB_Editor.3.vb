@@ -21,10 +21,12 @@ Partial Public Class DB_Editor
                 tb_lista_canali_preferiti.RemoveAll(Function(x) ((x.name = item.name) And (x.id = item.id) And (x.idgroup = item.idgroup)))
             Next
             ' Insertion point is the first row of the selected group. If the group has no rows
-            ' left, FindIndex gives -1 and the rows taken out above are not put back.
+            ' left, FindIndex gives -1 and the rows taken out above go back at the end of the list.
             iInsertPos = tb_lista_canali_preferiti.FindIndex(Function(x) x.idgroup = olvTarget.id)
             If iInsertPos <> -1 Then
                 tb_lista_canali_preferiti.InsertRange(iInsertPos, lista_da_spostare)
+            Else
+                tb_lista_canali_preferiti.AddRange(lista_da_spostare)
             End If
             e.Handled = True
             ' Clearing and reloading makes the view rebuild from the list after it was changed in

@@ -11,7 +11,7 @@ Module Enigma2
     ''' <summary>
     ''' Scratch value that holds a terrestrial frequency before it is divided by 1000.
     ''' </summary>
-    Public wCampoSingle As Single = 0
+    Public wCampoSingle As Double = 0
 
     Public dvbadapterSAT As String = ""
     Public dvbadapterDTT As String = ""

@@ -65,6 +65,13 @@ Public Class frmAggiornaAppl
     Private Sub WC_DownloadFileCompleted(sender As Object, e As ComponentModel.AsyncCompletedEventArgs) Handles WC.DownloadFileCompleted
         WC.Dispose()
         iconWait1.Visible = False
+        ' A failed or cancelled download leaves the folder as it is and closes the window.
+        If e.Error IsNot Nothing OrElse e.Cancelled Then
+            MessageBox.Show(e.Error?.Message, "D4K+Editor", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.Cursor = Cursors.Default
+            Me.Close()
+            Exit Sub
+        End If
 
         ' creo la cartella
         If IO.Directory.Exists(System.IO.Path.GetTempPath & "D4K+Editor") Then IO.Directory.Delete(System.IO.Path.GetTempPath & "D4K+Editor", True)
@@ -76,12 +83,14 @@ Public Class frmAggiornaAppl
 
             Dim ext_file As New SevenZip.SevenZipExtractor(System.IO.Path.GetTempPath & "update.zip")
 
-            ext_file.BeginExtractArchive(NuovaDirectory)
-
             AddHandler ext_file.ExtractionFinished, AddressOf ext_ExtractionFinished
+
+            ext_file.BeginExtractArchive(NuovaDirectory)
 
         Catch ex As Exception
             MessageBox.Show(String.Format("There's been a problem extracting that zip file.  {0}", ex.Message), "Error Extracting", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            Me.Cursor = Cursors.Default
+            Me.Close()
         End Try
     End Sub
 

@@ -43,6 +43,7 @@ Public Class frmImport
             End If
         End While
         streamReader1.Close()
+        textReader.Dispose()
 
         lvSaltelliti.CheckBoxes = True
 
@@ -76,6 +77,7 @@ Public Class frmImport
 
                 ReadFile(streamReader1, numrec)
                 streamReader1.Close()
+                textReader.Dispose()
                 writeListView(Now.ToString + " " + item.text + " rec: " + numrec.ToString)
                 Application.DoEvents()
             End If
@@ -114,6 +116,7 @@ Public Class frmImport
         Dim bouquet As String = 0
         Dim oPos As Integer = -1
         Dim oFrequency As Integer = -1
+        Dim oPol As String = ""
         Dim index_mux_t As Integer = 0
         Dim index_mux_s As Integer = 0
         Dim index_trs As Integer = 0
@@ -205,11 +208,10 @@ Public Class frmImport
         '************************************************************************************
         Dim o_chaneltags_sat As channeltags
         ' One type-4 tag is added for each satellite position in the import, sorted by position
-        ' and excluding 8888, so these ids follow on from 8 in position order. The tag name is the
-        ' scan-file name for that position. A position with no scan file makes Find return
-        ' Nothing, and the name lookup then fails.
+        ' and excluding 8888 and positions with no scan file, so these ids follow on from 8 in
+        ' position order. The tag name is the scan-file name for that position.
         For Each i In (From tb1 In tb_importchannel
-                       Where tb1.Pos <> 8888
+                       Where tb1.Pos <> 8888 AndAlso tb_satelliti.Exists(Function(f) f.pos = tb1.Pos)
                        Order By tb1.Pos
                        Select tb1.Pos).Distinct
             o_chaneltags_sat = New channeltags
@@ -315,10 +317,11 @@ Public Class frmImport
         '************************************************************************************
         writeListView(Now.ToString & " load service")
         Application.DoEvents()
-        ' Sorting by position and then frequency is what makes the change checks in the loop work.
-        ' A new satellite or a new mux is detected only by comparing with the previous row.
+        ' Sorting by position, frequency and polarisation is what makes the change checks in the
+        ' loop work. A new satellite or a new mux is detected only by comparing with the previous
+        ' row.
         Dim tb_importchannel_serv = From tb_serv In tb_importchannel
-                                    Order By tb_serv.Pos, tb_serv.Frequence
+                                    Order By tb_serv.Pos, tb_serv.Frequence, tb_serv.Pol
 
         'service  & dvbtransports
         Using cn As New SQLiteConnection("Data Source=" & pathBase & "/pineone/psb.db;Version=3;")
@@ -370,19 +373,21 @@ Public Class frmImport
                         ' satconf ids are 1-based, in the order positions appear in the sort.
                         ' Position 8888 sorts last and also takes a number. The description found
                         ' here is used as groupname, satinfo and netconfs. Its tag becomes the
-                        ' first tag of every channel on this position.
+                        ' first tag of every channel on this position. A position with no scan file
+                        ' has no description, and a new position always opens a new mux.
                         index_mux_s += 1
-                        servicetype = tb_satelliti.Find(Function(f) f.pos = tb.Pos).Descrizione  'descrizione policaster
-                        bouquet = tb_channeltags.Find(Function(f) f.name = servicetype).id
+                        servicetype = tb_satelliti.Find(Function(f) f.pos = tb.Pos)?.Descrizione  'descrizione policaster
+                        bouquet = If(tb_channeltags.Find(Function(f) f.name = servicetype)?.id, 0)
 
                         oPos = tb.Pos
+                        oFrequency = -1
                     End If
 
 
                     ''**************************************************************
                     'inizio creo file dvbmuxes
                     '**************************************************************
-                    If tb.Frequence = oFrequency Then
+                    If tb.Frequence = oFrequency And tb.Pol = oPol Then
                         'inserisco servixce solo dvbtransports
                     Else
                         'creo tb_dvbmuxes_dtt tb_dvbmuxes_sat
@@ -390,8 +395,8 @@ Public Class frmImport
                         'DTT
                         If tb.Pos = 8888 Then
                             ' One counter numbers both terrestrial and satellite muxes. Each
-                            ' transport takes the id of the mux written last. Rows on a frequency
-                            ' already written add only a transport and a channel, and index_mux_t,
+                            ' transport takes the id of the mux written last. Rows on a mux already
+                            ' written add only a transport and a channel, and index_mux_t,
                             ' mux_path and satconf_path still point at that mux.
                             index_mux_t += 1
 
@@ -482,6 +487,7 @@ Public Class frmImport
                         End If
                         'imposto frequenza vecchia equale a nuova
                         oFrequency = tb.Frequence
+                        oPol = tb.Pol
 
                     End If
 
@@ -498,7 +504,7 @@ Public Class frmImport
                         o_trs_dtt.pmt = tb.PMT
                         o_trs_dtt.stype = tb.ServiceType
                         o_trs_dtt.srvtype = tb.ServiceType
-                        o_trs_dtt.scrambled = If(InStr(tb.Codifica.ToUpper, "FTA") > 1, 0, 1)
+                        o_trs_dtt.scrambled = If(InStr(tb.Codifica.ToUpper, "FTA") > 0, 0, 1)
                         o_trs_dtt.channel = 0
                         o_trs_dtt.scanowner = 0
                         o_trs_dtt.audio_selected = -1
@@ -554,7 +560,7 @@ Public Class frmImport
                         o_trs_sat.pmt = tb.PMT
                         o_trs_sat.stype = tb.ServiceType
                         o_trs_sat.srvtype = tb.ServiceType
-                        o_trs_sat.scrambled = If(InStr(tb.Codifica.ToUpper, "FTA") > 1, 0, 1)
+                        o_trs_sat.scrambled = If(InStr(tb.Codifica.ToUpper, "FTA") > 0, 0, 1)
                         o_trs_sat.channel = 0
                         o_trs_sat.scanowner = 0
                         o_trs_sat.audio_selected = -1
@@ -648,7 +654,7 @@ Public Class frmImport
                     End If
 
                     'if FTA o Criptato
-                    If InStr(tb.Codifica.ToUpper, "FTA") > 1 Then
+                    If InStr(tb.Codifica.ToUpper, "FTA") > 0 Then
                         o_chaneltemp.tags.Add(tb_channeltags.Find(Function(f) f.name = "FTA").id)
                         cmd.Parameters("@number").Value = o_chaneltemp.id
                         cmd.Parameters("@name").Value = o_chaneltemp.name
@@ -883,28 +889,30 @@ Public Class frmImport
     Private Sub CaricaSat()
         Dim temp_position As Integer
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(pathBase & "/tvheadend/data/dvb-scan/dvb-s")
-            Dim reader As New IO.StreamReader(foundFile)
-            While Not reader.EndOfStream
-                Dim values() As String = Split(reader.ReadLine, " ")
-                ' Each "#LO" line starts a satellite at that position, named after the scan file.
-                ' The lines that follow are transponders of that position, with frequency,
-                ' polarisation, symbol rate and FEC in fields 1 to 4.
-                If values(0) = "#LO" Then
-                    temp_position = values(1)
-                    Dim o_sat As New Satelliti
-                    o_sat.pos = Replace(values(1), "#LO", "")
-                    o_sat.Descrizione = My.Computer.FileSystem.GetName(foundFile)
-                    tb_satelliti.Add(o_sat)
-                Else
-                    Dim importtemp As New importchannel
-                    importtemp.Pos = temp_position
-                    importtemp.Frequence = values(1)
-                    importtemp.Pol = values(2)
-                    importtemp.FEC = values(4)
-                    importtemp.SR = values(3)
-                    tb_sat_app.Add(importtemp)
-                End If
-            End While
+            Using reader As New IO.StreamReader(foundFile)
+                While Not reader.EndOfStream
+                    Dim values() As String = Split(reader.ReadLine, " ")
+                    ' Each "#LO" line starts a satellite at that position, named after the scan file.
+                    ' The lines that follow are transponders of that position, with frequency,
+                    ' polarisation, symbol rate and FEC in fields 1 to 4. Blank and other comment
+                    ' lines are skipped.
+                    If values(0) = "#LO" Then
+                        temp_position = values(1)
+                        Dim o_sat As New Satelliti
+                        o_sat.pos = Replace(values(1), "#LO", "")
+                        o_sat.Descrizione = My.Computer.FileSystem.GetName(foundFile)
+                        tb_satelliti.Add(o_sat)
+                    ElseIf values(0) <> "" And Not values(0).StartsWith("#") Then
+                        Dim importtemp As New importchannel
+                        importtemp.Pos = temp_position
+                        importtemp.Frequence = values(1)
+                        importtemp.Pol = values(2)
+                        importtemp.FEC = values(4)
+                        importtemp.SR = values(3)
+                        tb_sat_app.Add(importtemp)
+                    End If
+                End While
+            End Using
         Next
         ' Position 8888 is the entry the import treats as terrestrial. CaricaDati takes its tag
         ' name and the terrestrial netconfs from this description.

@@ -13,9 +13,9 @@ Public Class frmImportE2
     Dim tb_sat_app As New List(Of importchannel)
 
     ''' <summary>
-    ''' Indexed by the lamedb FEC code.
+    ''' Indexed by the lamedb FEC code; code 15 (no FEC) is handled apart.
     ''' </summary>
-    Dim wtb_E2_FEC() As String = {"AUTO", "1/2", "2/3", "3/4", "4/5", "5/6", "7/8", "8/9", "3/5", "9/10", "6/7"}
+    Dim wtb_E2_FEC() As String = {"AUTO", "1/2", "2/3", "3/4", "5/6", "7/8", "8/9", "3/5", "4/5", "9/10", "6/7"}
     ''' <summary>
     ''' Indexed by the lamedb polarisation code.
     ''' </summary>
@@ -42,6 +42,7 @@ Public Class frmImportE2
         Dim channeltag_E2 As String = 0
         Dim group_E2 As Integer = -1
         Dim freq_E2 As Integer = -1
+        Dim pol_E2 As String = ""
         Dim id_dvbconf As Integer = 0
         Dim id_muxes As Integer = 0
         Dim id_service As Integer = 0
@@ -100,7 +101,6 @@ Public Class frmImportE2
 
         'create satellite file
         Call CaricaSat()
-        Call Normalizzafrequenze()
 
         'cerca adapter -----------------------
         Call CercaAdapter()
@@ -110,6 +110,8 @@ Public Class frmImportE2
 
         'inserisce canali presenti su lamedb
         Call CaricaCanaliE2()
+        ' Frequencies are snapped once the channel list is filled.
+        Call Normalizzafrequenze()
 
         ' carica gruppi preferiti IPTV----------------
         lbinfo.Items.Add(Now.ToString & " load FAV")
@@ -270,7 +272,7 @@ Public Class frmImportE2
         Application.DoEvents()
         'carica service ------------------------------------------------
         Dim tb_serv_sort = From tb_serv In tb_importchannel
-                           Order By tb_serv.Pos, tb_serv.Frequence
+                           Order By tb_serv.Pos, tb_serv.Frequence, tb_serv.Pol
 
         Using connection = New SQLiteConnection("Data Source=" & pathBase & "/pineone/psb.db;Version=3;")
             connection.Open()
@@ -301,9 +303,9 @@ Public Class frmImportE2
                 commd2.Parameters.AddWithValue("@other_frequency_flag", "")
                 commd2.Parameters.AddWithValue("@transport_stream_id", "")
 
-                ' The loop depends on the Pos, Frequence sort. Satconf ids and muxes are opened
-                ' only when Pos or Frequence changes from the previous row, so unsorted input
-                ' would split one mux into many.
+                ' The loop depends on the Pos, Frequence, Pol sort. Satconf ids and muxes are
+                ' opened only when Pos, Frequence or Pol changes from the previous row, so unsorted
+                ' input would split one mux into many.
                 For Each tb_serv As importchannel In tb_serv_sort
                     'scrive dvbsatconf--------------------------------------------------------------
                     If tb_serv.Pos <> group_E2 Then
@@ -314,13 +316,14 @@ Public Class frmImportE2
                         ' picked here.
                         channeltag_E2 = tb_channeltags.Find(Function(f) f.name = netconfs_E2).id
                         group_E2 = tb_serv.Pos
+                        freq_E2 = -1
 
                     End If
 
-                    ' A mux is opened per change of frequency in the sorted sequence. Every
-                    ' following row with the same frequency attaches its transport to that mux's
-                    ' id and folder.
-                    If tb_serv.Frequence <> freq_E2 Then
+                    ' A mux is opened per change of position, frequency or polarisation in the
+                    ' sorted sequence. Every following row on the same mux attaches its transport
+                    ' to that mux's id and folder.
+                    If tb_serv.Frequence <> freq_E2 Or tb_serv.Pol <> pol_E2 Then
                         If tb_serv.Pos = 8888 Then '----------------dtt
                             'muxes
                             id_muxes += 1
@@ -407,6 +410,7 @@ Public Class frmImportE2
                             IO.File.WriteAllText(Module1.pathBase & "/tvheadend/dvbmuxes/" & dvbadapterSAT & "/" & dvbmuxes, output_sat, codifica)
                         End If
                         freq_E2 = tb_serv.Frequence
+                        pol_E2 = tb_serv.Pol
                     End If
 
                     'create trasponder
@@ -422,7 +426,7 @@ Public Class frmImportE2
                         dvbtransports_dtt_.stype = tb_serv.ServiceType
                         dvbtransports_dtt_.srvtype = tb_serv.ServiceType
                         'scrambled--------------------------------------
-                        If InStr(tb_serv.Codifica.ToUpper, "FTA") > 1 Then
+                        If InStr(tb_serv.Codifica.ToUpper, "FTA") > 0 Then
                             dvbtransports_dtt_.scrambled = 0
                         Else
                             dvbtransports_dtt_.scrambled = 1
@@ -486,7 +490,7 @@ Public Class frmImportE2
                         dvbtransports_sat_.stype = tb_serv.ServiceType
                         dvbtransports_sat_.srvtype = tb_serv.ServiceType
                         'scrambled--------------------------------------
-                        If InStr(tb_serv.Codifica.ToUpper, "FTA") > 1 Then
+                        If InStr(tb_serv.Codifica.ToUpper, "FTA") > 0 Then
                             dvbtransports_sat_.scrambled = 0
                         Else
                             dvbtransports_sat_.scrambled = 1
@@ -591,7 +595,7 @@ Public Class frmImportE2
                     End If
 
                     'scrive canali liberi
-                    If InStr(tb_serv.Codifica.ToUpper, "FTA") > 1 Then
+                    If InStr(tb_serv.Codifica.ToUpper, "FTA") > 0 Then
                         channels.tags.Add(tb_channeltags.Find(Function(f) f.name = "FTA").id)
 
                         'scrive channeltag e groupname sulla tabella tmp_import
@@ -625,7 +629,8 @@ Public Class frmImportE2
                     commd2.Parameters("@channel_id").Value = id_service.ToString
                     commd2.Parameters("@lock").Value = 0
                     commd2.Parameters("@rec_state").Value = 0
-                    commd2.Parameters("@mode").Value = IIf(tb_serv.VPID = 0, 1, 0)
+                    ' A missing video PID was read as 8191.
+                    commd2.Parameters("@mode").Value = IIf(tb_serv.VPID = 8191, 1, 0)
                     commd2.Parameters("@service_id").Value = tb_serv.SID
                     commd2.Parameters("@satinfo").Value = netconfs_E2
                     commd2.Parameters("@groupinfo").Value = ""
@@ -809,13 +814,14 @@ Public Class frmImportE2
                     Select tb_serv, tb_tras = tras_.FirstOrDefault()
 
         For Each tb In query
+            ' Services with no transponder entry, or whose transponder position has no entry in
+            ' tb_satelliti, are dropped without a log line.
+            If tb.tb_tras Is Nothing Then Continue For
 
             Dim importchannel As New importchannel
             importchannel.Pos = tb.tb_tras.satPos
 
             Dim sat As Satelliti = tb_satelliti.Find(Function(f) f.pos() = tb.tb_tras.satPos())
-            ' Services whose transponder position has no entry in tb_satelliti are dropped without
-            ' a log line.
             If sat IsNot Nothing Then
                 importchannel.Satellite = sat.Descrizione()
                 importchannel.PosOrbitale = "" ''
@@ -832,9 +838,9 @@ Public Class frmImportE2
                 ' 1 is QPSK; any other value becomes 8PSK.
                 importchannel.Modulation = If(tb.tb_tras.Modulation() = 1, "QPSK", "8PSK")
                 importchannel.SR = tb.tb_tras.SymRate()
-                ' The lamedb FEC code indexes wtb_E2_FEC, so codes 0-10 are accepted and others
-                ' throw.
-                importchannel.FEC = wtb_E2_FEC(tb.tb_tras.FEC())
+                ' The lamedb FEC code indexes wtb_E2_FEC, so codes 0-10 and 15 (no FEC) are
+                ' accepted and others throw.
+                importchannel.FEC = If(tb.tb_tras.FEC() = 15, "NONE", wtb_E2_FEC(tb.tb_tras.FEC()))
 
                 importchannel.Network = ""
                 importchannel.bitrate = 0
@@ -895,37 +901,39 @@ Public Class frmImportE2
     End Sub
 
     ''' <summary>
-    ''' Reads the satellite scan files. "#LO" lines declare a position named after the file; other
-    ''' lines add a transponder to tb_sat_app for the last declared position.
+    ''' Reads the satellite scan files. "#LO" lines declare a position named after the file; blank
+    ''' and other comment lines are skipped, and the rest add a transponder to tb_sat_app for the
+    ''' last declared position.
     ''' </summary>
     Private Sub CaricaSat()
 
         Dim satnum As Integer
 
         For Each File As String In My.Computer.FileSystem.GetFiles(pathBase & "/tvheadend/data/dvb-scan/dvb-s")
-            Dim sr As New StreamReader(File)
+            Using sr As New StreamReader(File)
 
-            While Not sr.EndOfStream
-                Dim array As String() = Split(sr.ReadLine(), " ")
-                If array(0) = "#LO" Then
-                    '#LO 8888 #it-All
-                    'variabile per associazione sat channell
-                    satnum = array(1)
-                    Dim Satelliti As New Satelliti
-                    Satelliti.pos = Replace(array(1), "#LO", "")
-                    Satelliti.Descrizione = My.Computer.FileSystem.GetName(File)
-                    tb_satelliti.Add(Satelliti)
-                Else
-                    Dim Importchannel As New importchannel
-                    Importchannel.Pos = satnum
-                    Importchannel.Frequence = array(1)
-                    Importchannel.Pol = array(2)
-                    Importchannel.FEC = array(4)
-                    Importchannel.SR = array(3)
-                    tb_sat_app.Add(Importchannel)
-                End If
+                While Not sr.EndOfStream
+                    Dim array As String() = Split(sr.ReadLine(), " ")
+                    If array(0) = "#LO" Then
+                        '#LO 8888 #it-All
+                        'variabile per associazione sat channell
+                        satnum = array(1)
+                        Dim Satelliti As New Satelliti
+                        Satelliti.pos = Replace(array(1), "#LO", "")
+                        Satelliti.Descrizione = My.Computer.FileSystem.GetName(File)
+                        tb_satelliti.Add(Satelliti)
+                    ElseIf array(0) <> "" And Not array(0).StartsWith("#") Then
+                        Dim Importchannel As New importchannel
+                        Importchannel.Pos = satnum
+                        Importchannel.Frequence = array(1)
+                        Importchannel.Pol = array(2)
+                        Importchannel.FEC = array(4)
+                        Importchannel.SR = array(3)
+                        tb_sat_app.Add(Importchannel)
+                    End If
 
-            End While
+                End While
+            End Using
         Next
 
         ' Position 8888 ("it-All") is always appended after the scan files.

@@ -62,7 +62,7 @@ Public Class frnTabella
                 Next
             End If
             System.Windows.Forms.Application.DoEvents()
-            sender.Item(e.ColumnIndex, e.RowIndex).Value = vs
+            e.Value = vs
 
         End If
 
@@ -80,7 +80,7 @@ Public Class frnTabella
                 Next
             End If
             System.Windows.Forms.Application.DoEvents()
-            sender.Item(e.ColumnIndex, e.RowIndex).Value = vl
+            e.Value = vl
 
         End If
 

@@ -80,6 +80,9 @@ Public Class DatabaseTests
                 SelectRows(form.objPreferiti, "TV5Monde")
                 Handler(form, "objPreferiti_ModelDropped", form.objPreferiti, New ModelDropEventArgs With {.SourceListView = form.objPreferiti, .DropTargetLocation = DropTargetLocation.AboveItem})
                 Assert.Equal({"TV5Monde", "Rai 1 HD", "Rai Radio 1"}, Shown(form.objPreferiti))
+                SelectRows(form.objPreferiti, "TV5Monde", "Rai 1 HD", "Rai Radio 1")
+                Handler(form, "objPreferiti_ModelDropped", form.objPreferiti, New ModelDropEventArgs With {.SourceListView = form.objPreferiti, .DropTargetLocation = DropTargetLocation.AboveItem})
+                Assert.Equal({"TV5Monde", "Rai 1 HD", "Rai Radio 1"}, Shown(form.objPreferiti))
                 Dim refused As New ModelDropEventArgs With {.SourceListView = form.objGruppi, .Effect = DragDropEffects.Move}
                 Handler(form, "objPreferiti_ModelCanDrop", form.objPreferiti, refused)
                 Assert.True(refused.Handled AndAlso refused.Effect = DragDropEffects.None)

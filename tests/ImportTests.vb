@@ -11,6 +11,26 @@ Public Class ImportTests
         Return Directory.GetFiles(pathBase & "/tvheadend/dvbmuxes/" & adapter).Select(Function(f) CInt(Newtonsoft.Json.Linq.JObject.Parse(File.ReadAllText(f))("adapternum"))).Distinct().ToArray()
     End Function
 
+    ''' <summary>Runs an import with a comment line and a blank line in the base archive's Astra scan file.</summary>
+    Private Shared Sub WithCommentedScanFile(import As Action)
+        Dim archive = Path.Combine(Folder, "tvdata.tar.gz")
+        Dim original = File.ReadAllBytes(archive)
+        Dim work = Path.Combine(Path.GetTempPath(), "tvdata-commented")
+        Try
+            ExtractTarGZ(archive, work)
+            File.AppendAllText(work & "/tvheadend/data/dvb-scan/dvb-s/Astra-19.2E", "# freq pol sr fec" & vbLf & vbLf)
+            CreateTarGZ(archive, work)
+            import()
+        Finally
+            File.WriteAllBytes(archive, original)
+        End Try
+    End Sub
+
+    ''' <summary>The satellite muxes written, as "file name FEC".</summary>
+    Private Shared Function Muxes() As String()
+        Return Directory.GetFiles(pathBase & "/tvheadend/dvbmuxes/adapter0").Select(Function(f) Path.GetFileName(f) & " " & CStr(Newtonsoft.Json.Linq.JObject.Parse(File.ReadAllText(f))("fec"))).OrderBy(Function(m) m).ToArray()
+    End Function
+
     <Fact>
     Public Sub Enigma2_bouquets_become_groups_of_the_open_database()
         OpenSample()
@@ -61,6 +81,29 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub Enigma2_settings_open_a_mux_for_each_position_frequency_and_polarisation()
+        WithCommentedScanFile(Sub() Run(Sub() Main.ImportaSettingsE2ToolStripMenuItem.PerformClick(),
+                                        Sub(f)
+                                            CType(f, frmImportE2).btImporta.PerformClick()
+                                            CType(f, frmImportE2).btChiudi.PerformClick()
+                                        End Sub,
+                                        Enter(Data("e2mux", "lamedb")),
+                                        Press("OK")))
+        ' 11765000 snaps to the scan file's 11766000; FEC code 4 is 5/6 and 15 is none.
+        Assert.Equal({"adapter011766000_H_satconf_1 2/3", "adapter011766000_H_satconf_2 NONE", "adapter011766000_V_satconf_2 5/6"}, Muxes())
+        Dim services As New List(Of String)
+        Using cn As New Data.SQLite.SQLiteConnection("Data Source=" & pathBase & "/pineone/psb.db;Version=3;")
+            cn.Open()
+            Using reader = New Data.SQLite.SQLiteCommand("select name, mode from service order by number", cn).ExecuteReader()
+                While reader.Read()
+                    services.Add(reader.GetString(0) & " " & reader.GetValue(1).ToString())
+                End While
+            End Using
+        End Using
+        Assert.Equal({"Tele 130 0", "Tele H 0", "Radio V 1"}, services)
+    End Sub
+
+    <Fact>
     Public Sub Satellites_are_imported_from_the_list_server_and_compressed()
         Dim packed = Path.Combine(Path.GetTempPath(), "satellites.tar.gz")
         File.Delete(packed)
@@ -84,6 +127,30 @@ Public Class ImportTests
         Run(Sub() Main.ApriStripMenuItem.PerformClick(), Enter(packed))
         Assert.Equal(9, tb_Lista_Canali.Count)
         Assert.Equal(16, tb_lista_gruppi_preferiti.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Satellite_import_opens_a_mux_for_each_position_frequency_and_polarisation()
+        Dim form = Main
+        Dim root = WebServer.Server.Root
+        Try
+            WebServer.Server.Root = Data("www")
+            WithCommentedScanFile(Sub() Run(Sub() form.ImportaSatellitiToolStripMenuItem.PerformClick(),
+                                            Sub(f)
+                                                Dim window = CType(f, frmImport)
+                                                window.lvSaltelliti.Items(0).Checked = True
+                                                window.btImporta.PerformClick()
+                                                window.btAnnulla.PerformClick()
+                                            End Sub,
+                                            Press("OK")))
+        Finally
+            WebServer.Server.Root = root
+        End Try
+        ' Position 235 has no scan file, so its row is left out.
+        Assert.Equal({"adapter011766000_H_satconf_1 2/3", "adapter011766000_H_satconf_2 3/4", "adapter011766000_V_satconf_2 3/4"}, Muxes())
+        Assert.Equal({"Free One", "Astra H", "Astra V"}, tb_Lista_Canali.Select(Function(c) c.channel).ToArray())
+        Assert.Equal({0, 0, 1}, tb_Lista_Canali.Select(Function(c) CInt(c.scramble)).ToArray())
+        Assert.Equal({"Free One", "Astra H"}, Favourites("FTA"))
     End Sub
 
     <Fact>

@@ -60,6 +60,16 @@ Public Class MainWindowTests
                 Assert.Equal(tb_channels.Count, viewer.DataGridView7.RowCount)
                 viewer.Close()
             End Sub)
+        tb_importchannel.Clear()
+        tb_importchannel.Add(New importchannel With {.Audio_pid = New List(Of Integer) From {650, 651}, .Audio_lang = New List(Of String) From {"ita", "eng"}})
+        Run(Sub()
+                Main.TabelleToolStripMenuItem.PerformClick()
+                Dim viewer = Application.OpenForms.OfType(Of frnTabella)().Single()
+                viewer.TabControl1.SelectedIndex = 1
+                Application.DoEvents()
+                Assert.Equal({"650 - 651 - ", "ita - eng - "}, {viewer.DataGridView11(0, 0).FormattedValue, viewer.DataGridView11(1, 0).FormattedValue})
+                viewer.Close()
+            End Sub)
     End Sub
 
     <Fact>
@@ -78,5 +88,25 @@ Public Class MainWindowTests
         Finally
             WebServer.Server.Root = root
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_failed_update_download_keeps_the_unpacked_folder_and_closes()
+        Dim served = Path.Combine(Path.GetTempPath(), "www-no-update")
+        Dim folder = Path.Combine(served, "updates.example", "update_prog")
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "update.dat"), "99.0.0.0")
+        File.WriteAllText(Path.Combine(folder, "readme.txt"), "")
+        Dim kept = Path.Combine(Path.GetTempPath(), "D4K+Editor", "kept")
+        Directory.CreateDirectory(Path.GetDirectoryName(kept))
+        File.WriteAllText(kept, "")
+        Dim root = WebServer.Server.Root
+        Try
+            WebServer.Server.Root = served
+            Run(Sub() CType(New frmAggiornaAppl(), Form).ShowDialog(), Sub(f) CType(f, frmAggiornaAppl).btAggiorna.PerformClick(), Press("OK"))
+        Finally
+            WebServer.Server.Root = root
+        End Try
+        Assert.True(File.Exists(kept))
     End Sub
 End Class
