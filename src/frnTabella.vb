@@ -48,6 +48,8 @@ Public Class frnTabella
     ''' tb_importchannel directly, so grid rows must stay in list order.
     ''' </summary>
     Private Sub DataGridView11_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DataGridView11.CellFormatting
+        ' The list is bound once; an import run while the viewer is open can leave it shorter.
+        If e.RowIndex >= tb_importchannel.Count Then Exit Sub
         If e.ColumnIndex = 0 Then
 
             Dim tn As List(Of Integer) = tb_importchannel(e.RowIndex).Audio_pid

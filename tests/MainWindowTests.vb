@@ -68,6 +68,9 @@ Public Class MainWindowTests
                 viewer.TabControl1.SelectedIndex = 1
                 Application.DoEvents()
                 Assert.Equal({"650 - 651 - ", "ita - eng - "}, {viewer.DataGridView11(0, 0).FormattedValue, viewer.DataGridView11(1, 0).FormattedValue})
+                ' An import while the viewer is open leaves the list shorter than the grid.
+                tb_importchannel.Clear()
+                Assert.Equal("", viewer.DataGridView11(0, 0).FormattedValue)
                 viewer.Close()
             End Sub)
     End Sub
