@@ -132,20 +132,14 @@ Public Class ImportTests
     <Fact>
     Public Sub Satellite_import_opens_a_mux_for_each_position_frequency_and_polarisation()
         Dim form = Main
-        Dim root = WebServer.Server.Root
-        Try
-            WebServer.Server.Root = Data("www")
-            WithCommentedScanFile(Sub() Run(Sub() form.ImportaSatellitiToolStripMenuItem.PerformClick(),
-                                            Sub(f)
-                                                Dim window = CType(f, frmImport)
-                                                window.lvSaltelliti.Items(0).Checked = True
-                                                window.btImporta.PerformClick()
-                                                window.btAnnulla.PerformClick()
-                                            End Sub,
-                                            Press("OK")))
-        Finally
-            WebServer.Server.Root = root
-        End Try
+        Serving(Data("www"), Sub() WithCommentedScanFile(Sub() Run(Sub() form.ImportaSatellitiToolStripMenuItem.PerformClick(),
+                                                                   Sub(f)
+                                                                       Dim window = CType(f, frmImport)
+                                                                       window.lvSaltelliti.Items(0).Checked = True
+                                                                       window.btImporta.PerformClick()
+                                                                       window.btAnnulla.PerformClick()
+                                                                   End Sub,
+                                                                   Press("OK"))))
         ' Position 235 has no scan file, so its row is left out.
         Assert.Equal({"adapter011766000_H_satconf_1 2/3", "adapter011766000_H_satconf_2 3/4", "adapter011766000_V_satconf_2 3/4"}, Muxes())
         Assert.Equal({"Free One", "Astra H", "Astra V"}, tb_Lista_Canali.Select(Function(c) c.channel).ToArray())

@@ -80,17 +80,13 @@ Public Class MainWindowTests
         Dim served = Path.Combine(Path.GetTempPath(), "www-update")
         Dim dat = Path.Combine(served, "updates.example", "update_prog", "update.dat")
         Directory.CreateDirectory(Path.GetDirectoryName(dat))
-        Dim root = WebServer.Server.Root
-        Try
-            WebServer.Server.Root = served
-            Dim version = Global.DB_Editor.My.MyProject.Application.Info.Version
-            File.WriteAllText(dat, New Version(version.Major, version.Minor, version.Build, version.Revision + 1).ToString())
-            Assert.Equal("ON", Run(Function() New frmAggiornaAppl().Tag))
-            File.WriteAllText(dat, version.ToString())
-            Assert.Equal("OFF", Run(Function() New frmAggiornaAppl().Tag))
-        Finally
-            WebServer.Server.Root = root
-        End Try
+        Serving(served, Sub()
+                            Dim version = Global.DB_Editor.My.MyProject.Application.Info.Version
+                            File.WriteAllText(dat, New Version(version.Major, version.Minor, version.Build, version.Revision + 1).ToString())
+                            Assert.Equal("ON", Run(Function() New frmAggiornaAppl().Tag))
+                            File.WriteAllText(dat, version.ToString())
+                            Assert.Equal("OFF", Run(Function() New frmAggiornaAppl().Tag))
+                        End Sub)
     End Sub
 
     <Fact>
@@ -103,13 +99,7 @@ Public Class MainWindowTests
         Dim kept = Path.Combine(Path.GetTempPath(), "D4K+Editor", "kept")
         Directory.CreateDirectory(Path.GetDirectoryName(kept))
         File.WriteAllText(kept, "")
-        Dim root = WebServer.Server.Root
-        Try
-            WebServer.Server.Root = served
-            Run(Sub() CType(New frmAggiornaAppl(), Form).ShowDialog(), Sub(f) CType(f, frmAggiornaAppl).btAggiorna.PerformClick(), Press("OK"))
-        Finally
-            WebServer.Server.Root = root
-        End Try
+        Serving(served, Sub() Run(Sub() CType(New frmAggiornaAppl(), Form).ShowDialog(), Sub(f) CType(f, frmAggiornaAppl).btAggiorna.PerformClick(), Press("OK")))
         Assert.True(File.Exists(kept))
     End Sub
 End Class

@@ -127,6 +127,17 @@ Public Module Ui
         target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
     End Sub
 
+    ''' <summary>Runs work with the stand-in server serving the given folder.</summary>
+    Public Sub Serving(root As String, work As Action)
+        Dim kept = WebServer.Server.Root
+        Try
+            WebServer.Server.Root = root
+            work()
+        Finally
+            WebServer.Server.Root = kept
+        End Try
+    End Sub
+
     Public Function Data(ParamArray parts() As String) As String
         Return Path.Combine({Folder, "data"}.Concat(parts).ToArray())
     End Function
