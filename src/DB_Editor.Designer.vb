@@ -36,7 +36,7 @@ Partial Class DB_Editor
     Friend WithEvents csmPreferiti_Incolla As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
     Friend WithEvents csmCanali As ContextMenuStrip
-    Friend WithEvents csmCanali_Aggiugi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents csmCanali_Aggiungi As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
     Friend WithEvents csmCanali_Cerca As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents objGruppi As ObjectListView
@@ -60,7 +60,7 @@ Partial Class DB_Editor
     Friend WithEvents StatusStrip4 As StatusStrip
     Friend WithEvents tsslCanali As ToolStripStatusLabel
     Friend WithEvents lblListacanalipreferiti As Label
-    Friend WithEvents ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StrumentiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
     <System.Diagnostics.DebuggerStepThrough()>
@@ -111,7 +111,7 @@ Partial Class DB_Editor
         Me.ApriStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SalvaStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StrumentiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ImportaGruppiDaE2ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ImportaSettingsE2ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ImportaSatellitiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -122,7 +122,7 @@ Partial Class DB_Editor
         Me.ToolStripFindDown = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripFindUp = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripClose = New System.Windows.Forms.ToolStripMenuItem()
-        Me.csmCanali_Aggiugi = New System.Windows.Forms.ToolStripMenuItem()
+        Me.csmCanali_Aggiungi = New System.Windows.Forms.ToolStripMenuItem()
         Me.csmCanali_Cerca = New System.Windows.Forms.ToolStripMenuItem()
         Me.csmCanali_hide = New System.Windows.Forms.ToolStripMenuItem()
         Me.csmCanali_hide_ON = New System.Windows.Forms.ToolStripMenuItem()
@@ -158,7 +158,7 @@ Partial Class DB_Editor
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileStripMenuItem, Me.ToolStripMenuItem, Me.LinguaToolStripMenuItem, Me.InfoStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileStripMenuItem, Me.StrumentiToolStripMenuItem, Me.LinguaToolStripMenuItem, Me.InfoStripMenuItem})
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Text = "MenuStrip1"
         Me.FileStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ApriStripMenuItem, Me.SalvaStripMenuItem, Me.ExitStripMenuItem})
@@ -170,9 +170,9 @@ Partial Class DB_Editor
         Me.SalvaStripMenuItem.Text = "&Salva"
         Me.ExitStripMenuItem.Name = "ExitStripMenuItem"
         Me.ExitStripMenuItem.Text = "&Esci"
-        Me.ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ImportaGruppiDaE2ToolStripMenuItem, Me.ImportaSettingsE2ToolStripMenuItem, Me.ImportaSatellitiToolStripMenuItem, Me.TabelleToolStripMenuItem})
-        Me.ToolStripMenuItem.Name = "ToolStripMenuItem"
-        Me.ToolStripMenuItem.Text = "Strumenti"
+        Me.StrumentiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ImportaGruppiDaE2ToolStripMenuItem, Me.ImportaSettingsE2ToolStripMenuItem, Me.ImportaSatellitiToolStripMenuItem, Me.TabelleToolStripMenuItem})
+        Me.StrumentiToolStripMenuItem.Name = "StrumentiToolStripMenuItem"
+        Me.StrumentiToolStripMenuItem.Text = "Strumenti"
         Me.ImportaGruppiDaE2ToolStripMenuItem.Name = "ImportaGruppiDaE2ToolStripMenuItem"
         Me.ImportaGruppiDaE2ToolStripMenuItem.Text = "Importa gruppi da E2"
         Me.ImportaSettingsE2ToolStripMenuItem.Name = "ImportaSettingsE2ToolStripMenuItem"
@@ -233,10 +233,10 @@ Partial Class DB_Editor
         '
         'csmCanali
         '
-        Me.csmCanali.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.csmCanali_Aggiugi, Me.ToolStripSeparator3, Me.csmCanali_Cerca, Me.ToolStripSeparator4, Me.csmCanali_hide, Me.csmCanali_lock})
+        Me.csmCanali.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.csmCanali_Aggiungi, Me.ToolStripSeparator3, Me.csmCanali_Cerca, Me.ToolStripSeparator4, Me.csmCanali_hide, Me.csmCanali_lock})
         Me.csmCanali.Name = "csmCanali"
-        Me.csmCanali_Aggiugi.Name = "csmCanali_Aggiugi"
-        Me.csmCanali_Aggiugi.Text = "Aggiungi al gruppo"
+        Me.csmCanali_Aggiungi.Name = "csmCanali_Aggiungi"
+        Me.csmCanali_Aggiungi.Text = "Aggiungi al gruppo"
         Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
         Me.csmCanali_Cerca.Name = "csmCanali_Cerca"
         Me.csmCanali_Cerca.Text = "Cerca"

@@ -233,7 +233,7 @@ Partial Public Class DB_Editor
 
     End Sub
 
-    Private Sub csmCanali_Aggiugi_Click(sender As Object, e As EventArgs) Handles csmCanali_Aggiugi.Click
+    Private Sub csmCanali_Aggiungi_Click(sender As Object, e As EventArgs) Handles csmCanali_Aggiungi.Click
         Dim olvTarget As Lista_gruppi_preferiti = objGruppi.SelectedObject
         Dim lLista_canali = objListaCanali.SelectedObjects
         If IsNothing(olvTarget) Then

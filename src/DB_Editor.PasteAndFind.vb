@@ -9,8 +9,6 @@ Imports System.Windows.Forms
 Partial Public Class DB_Editor
     Inherits System.Windows.Forms.Form
 
-#Disable Warning IDE0044 ' Aggiungi modificatore di sola lettura
-#Enable Warning IDE0044 ' Aggiungi modificatore di sola lettura
     ''' <summary>
     ''' Builds favourite entries from the rows in buffer_riga, attaches each to the group selected
     ''' in objGruppi, and inserts them into tb_lista_canali_preferiti.
@@ -114,19 +112,19 @@ Partial Public Class DB_Editor
         objListaCanali.ModelFilter = Nothing
         objListaCanali.Focus()
         ' The search starts one row past the last hit, so repeated clicks move on to the next
-        ' match. SerachRow never goes past the last row.
-        If SerachRow < objListaCanali.Items.Count - 1 Then SerachRow += 1
-        If (SerachRow <= objListaCanali.Items.Count) Then
+        ' match. SearchRow never goes past the last row.
+        If SearchRow < objListaCanali.Items.Count - 1 Then SearchRow += 1
+        If (SearchRow <= objListaCanali.Items.Count) Then
             Dim objectColumn As BrightIdeasSoftware.OLVColumn
             objectColumn = objListaCanali.GetColumn(0)
             ' FindMatchingRow matches against the primary sort column, so the search runs on the
             ' first column.
             objListaCanali.PrimarySortColumn = objectColumn
-            Dim index As Integer = objListaCanali.FindMatchingRow(ToolStripFindText.Text, SerachRow, SearchDirectionHint.Down)
+            Dim index As Integer = objListaCanali.FindMatchingRow(ToolStripFindText.Text, SearchRow, SearchDirectionHint.Down)
             If (index <> -1) Then
                 objListaCanali.SelectedIndex = index
                 objListaCanali.Items.Item(index).EnsureVisible()
-                SerachRow = index
+                SearchRow = index
             End If
         End If
 
@@ -135,18 +133,18 @@ Partial Public Class DB_Editor
 
     Private Sub ToolStripFindUp_Click(sender As Object, e As EventArgs) Handles ToolStripFindUp.Click
         objListaCanali.Focus()
-        If (SerachRow <= objListaCanali.Items.Count) Then
-            ' The search steps back one row first so the current hit is not found again. SerachRow
+        If (SearchRow <= objListaCanali.Items.Count) Then
+            ' The search steps back one row first so the current hit is not found again. SearchRow
             ' never goes below 0.
-            If SerachRow > 0 Then SerachRow -= 1
+            If SearchRow > 0 Then SearchRow -= 1
             Dim objectColumn As BrightIdeasSoftware.OLVColumn
             objectColumn = objListaCanali.GetColumn(0)
             objListaCanali.PrimarySortColumn = objectColumn
-            Dim index As Integer = objListaCanali.FindMatchingRow(ToolStripFindText.Text, SerachRow, SearchDirectionHint.Up)
+            Dim index As Integer = objListaCanali.FindMatchingRow(ToolStripFindText.Text, SearchRow, SearchDirectionHint.Up)
             If (index <> -1) Then
                 objListaCanali.SelectedIndex = index
                 objListaCanali.Items.Item(index).EnsureVisible()
-                SerachRow = index
+                SearchRow = index
             End If
         End If
 

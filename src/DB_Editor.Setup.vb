@@ -67,7 +67,7 @@ Partial Public Class DB_Editor
         olvfrequency.Text = CercaTraduzione("01-004", Module1.info_setting.lingua)
         olvpossat.Text = CercaTraduzione("01-005", Module1.info_setting.lingua)
         olvsid.Text = CercaTraduzione("01-006", Module1.info_setting.lingua)
-        csmCanali_Aggiugi.Text = CercaTraduzione("01-007", Module1.info_setting.lingua)
+        csmCanali_Aggiungi.Text = CercaTraduzione("01-007", Module1.info_setting.lingua)
         csmCanali_Cerca.Text = CercaTraduzione("01-008", Module1.info_setting.lingua)
         olvgruppo.Text = CercaTraduzione("01-009", Module1.info_setting.lingua)
         csmGroup_inserisci.Text = CercaTraduzione("01-010", Module1.info_setting.lingua)
@@ -94,7 +94,7 @@ Partial Public Class DB_Editor
         ApriStripMenuItem.Text = CercaTraduzione("01-028", Module1.info_setting.lingua)
         SalvaStripMenuItem.Text = CercaTraduzione("01-029", Module1.info_setting.lingua)
         ExitStripMenuItem.Text = CercaTraduzione("01-030", Module1.info_setting.lingua)
-        ToolStripMenuItem.Text = CercaTraduzione("01-031", Module1.info_setting.lingua)
+        StrumentiToolStripMenuItem.Text = CercaTraduzione("01-031", Module1.info_setting.lingua)
         ImportaGruppiDaE2ToolStripMenuItem.Text = CercaTraduzione("01-032", Module1.info_setting.lingua)
         ImportaSettingsE2ToolStripMenuItem.Text = CercaTraduzione("01-052", Module1.info_setting.lingua)
         InfoStripMenuItem.Text = CercaTraduzione("01-033", Module1.info_setting.lingua)
@@ -141,7 +141,7 @@ Partial Public Class DB_Editor
     ''' <summary>
     ''' Apertura database TV
     ''' </summary>
-    Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles ApriStripMenuItem.Click
+    Private Sub ApriStripMenuItem_Click(sender As Object, e As EventArgs) Handles ApriStripMenuItem.Click
         Dim file = New OpenFileDialog
         ' Every archive is extracted into this fixed folder. Saving packs pathBase again, so it
         ' must already hold the data from the last opened file.
@@ -177,7 +177,7 @@ Partial Public Class DB_Editor
     ''' <summary>
     ''' Salvataggio database TV
     ''' </summary>
-    Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles SalvaStripMenuItem.Click
+    Private Sub SalvaStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvaStripMenuItem.Click
         Dim file = New SaveFileDialog
         file.Title = "Save File Dialog"
         file.FileName = "tvdata.tar.gz"
@@ -201,14 +201,14 @@ Partial Public Class DB_Editor
     ''' <summary>
     ''' uscita dal programma
     ''' </summary>
-    Private Sub ExitToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ExitStripMenuItem.Click
+    Private Sub ExitStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitStripMenuItem.Click
         Application.Exit()
     End Sub
 
     ''' <summary>
     ''' Import gruppi da decoder Enigma2
     ''' </summary>
-    Private Sub ImpoeraGruppiDaE2ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImportaGruppiDaE2ToolStripMenuItem.Click
+    Private Sub ImportaGruppiDaE2ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImportaGruppiDaE2ToolStripMenuItem.Click
         Dim frm As New frmGruppi
         frm.ShowDialog()
         frm.Dispose()
@@ -235,13 +235,13 @@ Partial Public Class DB_Editor
     ''' <summary>
     ''' Form informazioni
     ''' </summary>
-    Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles InfoStripMenuItem.Click
+    Private Sub InfoStripMenuItem_Click(sender As Object, e As EventArgs) Handles InfoStripMenuItem.Click
         Dim frm As New frmInfo
         frm.ShowDialog()
         frm.Dispose()
     End Sub
 
-    Dim SerachRow As Integer = 0
+    Dim SearchRow As Integer = 0
 
     ''' <summary>
     ''' Inizializzazione varibili globali oggetti
