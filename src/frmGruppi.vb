@@ -12,7 +12,7 @@ Public Class frmGruppi
         ' Aggiungere le eventuali istruzioni di inizializzazione dopo la chiamata a InitializeComponent().
         Me.Text = CercaTraduzione("01-032", info_setting.lingua)
     End Sub
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmGruppi_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim num_sat, num_dtt As Integer
         Dim strFile As String
         Dim dlgFile As OpenFileDialog = New OpenFileDialog
@@ -80,9 +80,9 @@ Public Class frmGruppi
                     msg = Replace(Replace(CercaTraduzione("02-008", info_setting.lingua), "XXX", item.text) _
                         , "YYY", numcanali.ToString) + vbCrLf
                     msgtot = msgtot & vbCrLf & msg
-                    writeListView("")
-                    writeListView(msg)
-                    writeListView("--------------------------------------")
+                    writeLog("")
+                    writeLog(msg)
+                    writeLog("--------------------------------------")
                 End If
             End If
         Next
@@ -126,9 +126,9 @@ Public Class frmGruppi
                 gruppo.id = max_idgruppo
                 gruppo.type = 6
                 tb_lista_gruppi_preferiti.Add(gruppo)
-                writeListView("----------------------------------")
-                writeListView("Import group : " + tsp.BouquetName)
-                writeListView("----------------------------------")
+                writeLog("----------------------------------")
+                writeLog("Import group : " + tsp.BouquetName)
+                writeLog("----------------------------------")
             End If
 
             '---------------- gestione canali ------------------------------------------
@@ -151,7 +151,7 @@ Public Class frmGruppi
                         descrizcana = find_canale.NomeCanale
                     End If
                     errchan = "SID=" + tsp.SID.ToString + " NID=" + tsp.NID.ToString + " TID=" + tsp.TID.ToString + " " + descrizcana
-                    writeListView("channel not imported : " + errchan)
+                    writeLog("channel not imported : " + errchan)
 
                 Else
                     ' A matched service with no channel name is counted as not imported.
@@ -165,7 +165,7 @@ Public Class frmGruppi
                             descrizcana = find_canale.NomeCanale
                         End If
                         errchan = "SID=" + tsp.SID.ToString + " NID=" + tsp.NID.ToString + " TID=" + tsp.TID.ToString + " " + descrizcana
-                        writeListView("channel not imported : " + errchan)
+                        writeLog("channel not imported : " + errchan)
                     Else
                         Dim canale As New lista_canali_preferiti
                         canale.id = 0
@@ -203,7 +203,7 @@ Public Class frmGruppi
             item.checked = False
         Next
     End Sub
-    Private Sub writeListView(ByVal testo As String)
+    Private Sub writeLog(ByVal testo As String)
         ' This lets the log repaint while the import loop runs on the UI thread.
         Application.DoEvents()
         RichTextBox1.AppendText(testo + vbCrLf)
@@ -211,7 +211,7 @@ Public Class frmGruppi
     End Sub
 
     Dim numcheck As Integer = 0
-    Private Sub ListView1_ItemCheck1(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles lvGruppi.ItemCheck
+    Private Sub lvGruppi_ItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles lvGruppi.ItemCheck
 
         ' ItemCheck fires before the change, so CurrentValue is the old state; going from
         ' unchecked (0) to checked adds one to numcheck.

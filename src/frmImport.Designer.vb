@@ -24,7 +24,7 @@ Partial Class frmImport
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmImport))
-        Me.lvSaltelliti = New System.Windows.Forms.ListView()
+        Me.lvSatelliti = New System.Windows.Forms.ListView()
         Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.csmCheck = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.csmCheck_SelezionaTutti = New System.Windows.Forms.ToolStripMenuItem()
@@ -39,28 +39,28 @@ Partial Class frmImport
         Me.FlowLayoutPanel1.SuspendLayout()
         Me.SuspendLayout()
         '
-        'lvSaltelliti
+        'lvSatelliti
         '
-        Me.lvSaltelliti.Alignment = System.Windows.Forms.ListViewAlignment.Left
-        Me.lvSaltelliti.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.lvSatelliti.Alignment = System.Windows.Forms.ListViewAlignment.Left
+        Me.lvSatelliti.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
-        Me.lvSaltelliti.BackColor = System.Drawing.Color.White
-        Me.lvSaltelliti.CheckBoxes = True
-        Me.lvSaltelliti.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1})
-        Me.lvSaltelliti.ContextMenuStrip = Me.csmCheck
-        Me.lvSaltelliti.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lvSaltelliti.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
-        Me.lvSaltelliti.HideSelection = False
-        Me.lvSaltelliti.Location = New System.Drawing.Point(4, 36)
-        Me.lvSaltelliti.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
-        Me.lvSaltelliti.MultiSelect = False
-        Me.lvSaltelliti.Name = "lvSaltelliti"
-        Me.lvSaltelliti.ShowGroups = False
-        Me.lvSaltelliti.Size = New System.Drawing.Size(255, 395)
-        Me.lvSaltelliti.TabIndex = 5
-        Me.lvSaltelliti.UseCompatibleStateImageBehavior = False
-        Me.lvSaltelliti.View = System.Windows.Forms.View.Details
+        Me.lvSatelliti.BackColor = System.Drawing.Color.White
+        Me.lvSatelliti.CheckBoxes = True
+        Me.lvSatelliti.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1})
+        Me.lvSatelliti.ContextMenuStrip = Me.csmCheck
+        Me.lvSatelliti.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lvSatelliti.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
+        Me.lvSatelliti.HideSelection = False
+        Me.lvSatelliti.Location = New System.Drawing.Point(4, 36)
+        Me.lvSatelliti.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
+        Me.lvSatelliti.MultiSelect = False
+        Me.lvSatelliti.Name = "lvSatelliti"
+        Me.lvSatelliti.ShowGroups = False
+        Me.lvSatelliti.Size = New System.Drawing.Size(255, 395)
+        Me.lvSatelliti.TabIndex = 5
+        Me.lvSatelliti.UseCompatibleStateImageBehavior = False
+        Me.lvSatelliti.View = System.Windows.Forms.View.Details
         '
         'ColumnHeader1
         '
@@ -175,7 +175,7 @@ Partial Class frmImport
         Me.Controls.Add(Me.lbinfo)
         Me.Controls.Add(Me.FlowLayoutPanel1)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.lvSaltelliti)
+        Me.Controls.Add(Me.lvSatelliti)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
@@ -192,7 +192,7 @@ Partial Class frmImport
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents lvSaltelliti As ListView
+    Friend WithEvents lvSatelliti As ListView
     Friend WithEvents ColumnHeader1 As ColumnHeader
     Friend WithEvents Label1 As Label
     Friend WithEvents FlowLayoutPanel1 As FlowLayoutPanel

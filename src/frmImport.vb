@@ -39,13 +39,13 @@ Public Class frmImport
             ' used as the file name to download.
             If values(0) <> ogroup Then
                 ogroup = values(0)
-                lvSaltelliti.Items.Add(values(1), values(0))
+                lvSatelliti.Items.Add(values(1), values(0))
             End If
         End While
         streamReader1.Close()
         textReader.Dispose()
 
-        lvSaltelliti.CheckBoxes = True
+        lvSatelliti.CheckBoxes = True
 
     End Sub
 
@@ -56,7 +56,7 @@ Public Class frmImport
 
 
     Private Sub btImporta_Click(sender As Object, e As EventArgs) Handles btImporta.Click
-        If lvSaltelliti.CheckedItems.Count = 0 Then
+        If lvSatelliti.CheckedItems.Count = 0 Then
             Exit Sub
         End If
 
@@ -69,7 +69,7 @@ Public Class frmImport
         ' Import stays disabled while downloading and rebuilding. DoEvents keeps the log updating
         ' in the meantime.
         btImporta.Enabled = False
-        For Each item As Object In lvSaltelliti.Items
+        For Each item As Object In lvSatelliti.Items
             If item.checked = True Then
                 Dim pathimage As String = "http://satlists.example/dati/" & item.imagekey.ToString
                 Dim textReader As New WebClient()
@@ -78,7 +78,7 @@ Public Class frmImport
                 ReadFile(streamReader1, numrec)
                 streamReader1.Close()
                 textReader.Dispose()
-                writeListView(Now.ToString + " " + item.text + " rec: " + numrec.ToString)
+                writeLog(Now.ToString + " " + item.text + " rec: " + numrec.ToString)
                 Application.DoEvents()
             End If
         Next
@@ -87,21 +87,21 @@ Public Class frmImport
 
         'pulisco tabelle 
         PulisciTabelle()
-        writeListView(Now.ToString & " Clear tables")
+        writeLog(Now.ToString & " Clear tables")
 
         'apro il database
         pathBase = "C:/ftpTemp/dinobot_base"
-        writeListView(Now.ToString & " start extraction database")
+        writeLog(Now.ToString & " start extraction database")
         ' The archive must be extracted before CaricaDati runs, because CaricaDati reads the scan
         ' files and adapters from the extracted tree and writes into it.
         ExtractTarGZ(Application.StartupPath & "/tvdata.tar.gz", pathBase)
-        writeListView(Now.ToString & " end extraction database")
-        writeListView(Now.ToString & " start import from internet")
+        writeLog(Now.ToString & " end extraction database")
+        writeLog(Now.ToString & " start import from internet")
         Application.DoEvents()
 
         CaricaDati()
 
-        writeListView(Now.ToString & " end import from internet")
+        writeLog(Now.ToString & " end import from internet")
         Me.Cursor = Cursors.Default
         MsgBox(CercaTraduzione("03-004", info_setting.lingua))
         btCompressione.Enabled = True
@@ -136,7 +136,7 @@ Public Class frmImport
         '*************************
         'carico tb_channeltegs
         '*************************
-        writeListView(Now.ToString & " load FAV")
+        writeLog(Now.ToString & " load FAV")
 
 
         '************************************************************************************
@@ -252,7 +252,7 @@ Public Class frmImport
 
         'carico preferiti json 
         '*************************
-        writeListView(Now.ToString & " load tb_channeltags")
+        writeLog(Now.ToString & " load tb_channeltags")
         Application.DoEvents()
 
         Using cn As New SQLiteConnection("Data Source=" & pathBase & "/pineone/psb.db;Version=3;")
@@ -293,13 +293,13 @@ Public Class frmImport
                         temp_channetags.id = tb.id
                         temp_channetags.type = tb.type
 
-                        Dim mysettingretsrt As New JsonSerializerSettings
-                        mysettingretsrt.NullValueHandling = NullValueHandling.Ignore
-                        mysettingretsrt.Formatting = Formatting.Indented
+                        Dim jsonSettings As New JsonSerializerSettings
+                        jsonSettings.NullValueHandling = NullValueHandling.Ignore
+                        jsonSettings.Formatting = Formatting.Indented
 
                         ' Indented JSON uses CRLF line endings on Windows. These files are written
                         ' with LF line endings only.
-                        Dim jsonData = Replace(JsonConvert.SerializeObject(temp_channetags, mysettingretsrt), vbCrLf, vbLf)
+                        Dim jsonData = Replace(JsonConvert.SerializeObject(temp_channetags, jsonSettings), vbCrLf, vbLf)
 
                         System.IO.File.WriteAllText(pathBase & "/tvheadend/channeltags/" & tb.id.ToString, jsonData, codifica)
 
@@ -315,7 +315,7 @@ Public Class frmImport
         '************************************************************************************
         'carico service e dvbtransports
         '************************************************************************************
-        writeListView(Now.ToString & " load service")
+        writeLog(Now.ToString & " load service")
         Application.DoEvents()
         ' Sorting by position, frequency and polarisation is what makes the change checks in the
         ' loop work. A new satellite or a new mux is detected only by comparing with the previous
@@ -428,10 +428,10 @@ Public Class frmImport
 
                             'scrivo tb_dvbmuxes_dtt
                             dvbadapterNum = dvbadapterDTTnum
-                            Dim Settingretsrt As New JsonSerializerSettings
-                            Settingretsrt.NullValueHandling = NullValueHandling.Ignore
-                            Settingretsrt.Formatting = Formatting.Indented
-                            Dim jsonData = JsonConvert.SerializeObject(o_mux_dtt, Settingretsrt)
+                            Dim jsonSettings As New JsonSerializerSettings
+                            jsonSettings.NullValueHandling = NullValueHandling.Ignore
+                            jsonSettings.Formatting = Formatting.Indented
+                            Dim jsonData = JsonConvert.SerializeObject(o_mux_dtt, jsonSettings)
                             jsonData = Replace(multiple_to_Stream(jsonData), vbCrLf, vbLf)
                             mux_path = dvbadapterDTT & o_mux_dtt.frequency.ToString
                             System.IO.File.WriteAllText(pathBase & "/tvheadend/dvbmuxes/" & dvbadapterDTT & "/" & mux_path, jsonData, codifica)
@@ -473,10 +473,10 @@ Public Class frmImport
 
                             'scrivo tb_dvbmuxes_sat
                             dvbadapterNum = dvbadapterSATnum
-                            Dim Settingretsrt As New JsonSerializerSettings
-                            Settingretsrt.NullValueHandling = NullValueHandling.Ignore
-                            Settingretsrt.Formatting = Formatting.Indented
-                            Dim jsonData = JsonConvert.SerializeObject(o_mux_sat, Settingretsrt)
+                            Dim jsonSettings As New JsonSerializerSettings
+                            jsonSettings.NullValueHandling = NullValueHandling.Ignore
+                            jsonSettings.Formatting = Formatting.Indented
+                            Dim jsonData = JsonConvert.SerializeObject(o_mux_sat, jsonSettings)
                             jsonData = Replace(multiple_to_Stream(jsonData), vbCrLf, vbLf)
                             ' Example: adapter name "X", frequency 11766000, Pol "H" and satconf 2
                             ' give "X11766000_H_satconf_2". This name is also the transport folder
@@ -541,10 +541,10 @@ Public Class frmImport
                         tb_dvbtransports_dtt.Add(o_trs_dtt)
 
                         'scrivo tb_dvbtransports_dtt
-                        Dim Settingretsrt3 As New JsonSerializerSettings
-                        Settingretsrt3.NullValueHandling = NullValueHandling.Ignore
-                        Settingretsrt3.Formatting = Formatting.Indented
-                        Dim jsonData3 = JsonConvert.SerializeObject(o_trs_dtt, Settingretsrt3)
+                        Dim jsonSettingsDtt As New JsonSerializerSettings
+                        jsonSettingsDtt.NullValueHandling = NullValueHandling.Ignore
+                        jsonSettingsDtt.Formatting = Formatting.Indented
+                        Dim jsonData3 = JsonConvert.SerializeObject(o_trs_dtt, jsonSettingsDtt)
                         jsonData3 = Replace(multiple_to_Stream(jsonData3), vbCrLf, vbLf)
 
                         System.IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbtransports/" & mux_path)
@@ -594,10 +594,10 @@ Public Class frmImport
 
                         tb_dvbtransports_sat.Add(o_trs_sat)
                         'scrivo tb_dvbtransports_sat
-                        Dim Settingretsrt2 As New JsonSerializerSettings
-                        Settingretsrt2.NullValueHandling = NullValueHandling.Ignore
-                        Settingretsrt2.Formatting = Formatting.Indented
-                        Dim jsonData2 = JsonConvert.SerializeObject(o_trs_sat, Settingretsrt2)
+                        Dim jsonSettingsSat As New JsonSerializerSettings
+                        jsonSettingsSat.NullValueHandling = NullValueHandling.Ignore
+                        jsonSettingsSat.Formatting = Formatting.Indented
+                        Dim jsonData2 = JsonConvert.SerializeObject(o_trs_sat, jsonSettingsSat)
                         jsonData2 = Replace(multiple_to_Stream(jsonData2), vbCrLf, vbLf)
                         System.IO.Directory.CreateDirectory(pathBase & "/tvheadend/dvbtransports/" & satconf_path)
                         System.IO.File.WriteAllText(pathBase & "/tvheadend/dvbtransports/" & satconf_path & "/" & satconf_path & "_" & o_trs_sat.service_id.ToString("X4"), jsonData2, codifica)
@@ -666,11 +666,11 @@ Public Class frmImport
 
                     tb_channels.Add(o_chaneltemp)
 
-                    Dim SettingrechService As New JsonSerializerSettings
-                    SettingrechService.NullValueHandling = NullValueHandling.Ignore
-                    SettingrechService.Formatting = Formatting.Indented
+                    Dim jsonSettingsChannel As New JsonSerializerSettings
+                    jsonSettingsChannel.NullValueHandling = NullValueHandling.Ignore
+                    jsonSettingsChannel.Formatting = Formatting.Indented
 
-                    Dim jsonData4 = Replace(JsonConvert.SerializeObject(o_chaneltemp, SettingrechService), vbCrLf, vbLf)
+                    Dim jsonData4 = Replace(JsonConvert.SerializeObject(o_chaneltemp, jsonSettingsChannel), vbCrLf, vbLf)
                     System.IO.File.WriteAllText(pathBase & "/tvheadend/channels/" & index_trs.ToString, jsonData4, codifica)
 
                     'service
@@ -709,7 +709,7 @@ Public Class frmImport
 
         'mi creo dvbsatconf per struttura canali
         '*************************
-        writeListView(Now.ToString & " load dvbsatconf")
+        writeLog(Now.ToString & " load dvbsatconf")
         ' One satconf file is written for each distinct pair of satconf id and satellite name. The
         ' longitude is the position of the satellite with that description.
         For Each tb In (From tb1 In tb_dvbmuxes_sat
@@ -735,11 +735,11 @@ Public Class frmImport
             o_dvbsatconf.swlegacy = 0
 
 
-            Dim Settingretsrt As New JsonSerializerSettings
-            Settingretsrt.NullValueHandling = NullValueHandling.Ignore
-            Settingretsrt.Formatting = Formatting.Indented
+            Dim jsonSettings As New JsonSerializerSettings
+            jsonSettings.NullValueHandling = NullValueHandling.Ignore
+            jsonSettings.Formatting = Formatting.Indented
 
-            Dim jsonData = JsonConvert.SerializeObject(o_dvbsatconf, Settingretsrt)
+            Dim jsonData = JsonConvert.SerializeObject(o_dvbsatconf, jsonSettings)
             jsonData = Replace(jsonData, vbCrLf, vbLf)
             ' VB identifiers cannot start with a digit, so the property is declared as _22khz and
             ' renamed in the written JSON.
@@ -991,12 +991,12 @@ Public Class frmImport
 
             Dim NomeFile As String = SaveFileDialog1.FileName
             Me.Cursor = Cursors.WaitCursor
-            writeListView(Now.ToString & " start compression tvdata.tar.gz")
+            writeLog(Now.ToString & " start compression tvdata.tar.gz")
             Application.DoEvents()
             ' This packs the whole working folder, including the files the import wrote, into the
             ' chosen archive.
             CreateTarGZ(NomeFile, pathBase)
-            writeListView(Now.ToString & " end compression tvdata.tar.gz")
+            writeLog(Now.ToString & " end compression tvdata.tar.gz")
             Application.DoEvents()
             Me.Cursor = Cursors.Default
 
@@ -1004,18 +1004,18 @@ Public Class frmImport
     End Sub
 
     Private Sub csmCheck_SelezionaTutti_Click(sender As Object, e As EventArgs) Handles csmCheck_SelezionaTutti.Click
-        For Each item In lvSaltelliti.Items
+        For Each item In lvSatelliti.Items
             item.checked = True
         Next
     End Sub
 
     Private Sub csmCheck_DeselezionaTutti_Click(sender As Object, e As EventArgs) Handles csmCheck_DeselezionaTutti.Click
-        For Each item In lvSaltelliti.Items
+        For Each item In lvSatelliti.Items
             item.checked = False
         Next
     End Sub
 
-    Private Sub ListView1_ItemCheck1(sender As Object, e As ItemCheckEventArgs) Handles lvSaltelliti.ItemCheck
+    Private Sub lvSatelliti_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles lvSatelliti.ItemCheck
         ' ItemCheck fires before the state changes, so a CurrentValue of 0 means the item is being
         ' checked. Any change to the selection disables compression until the next import
         ' finishes.
@@ -1034,7 +1034,7 @@ Public Class frmImport
 
     End Sub
 
-    Private Sub writeListView(testo As String)
+    Private Sub writeLog(testo As String)
         lbinfo.Items.Add(testo)
         ' This moves the selection to the line just added, keeping the latest message in view.
         ' After Clear the index goes from -1 to 0.

@@ -51,24 +51,24 @@ Public Class frmImportE2
 
         ' Create OpenFileDialog 
         Dim file_selezionato As String
-        Dim lamdedb As New OpenFileDialog()
+        Dim lamedb As New OpenFileDialog()
 
         ' Set filter options and filter index.
-        lamdedb.Title = "Open File Dialog"
-        lamdedb.InitialDirectory = "c:"
+        lamedb.Title = "Open File Dialog"
+        lamedb.InitialDirectory = "c:"
 
-        lamdedb.Filter = "lamedb files (lamedb)|lamedb"
-        lamdedb.FilterIndex = 2
-        lamdedb.RestoreDirectory = True
+        lamedb.Filter = "lamedb files (lamedb)|lamedb"
+        lamedb.FilterIndex = 2
+        lamedb.RestoreDirectory = True
 
         ' Call the ShowDialog method to show the dialog box.
-        If lamdedb.ShowDialog() <> DialogResult.OK Then
+        If lamedb.ShowDialog() <> DialogResult.OK Then
             ' Cancelling the file dialog closes the import window.
             Me.Close()
             Exit Sub
         End If
         ' Process input if the user clicked OK.
-        file_selezionato = lamdedb.FileName
+        file_selezionato = lamedb.FileName
         'fine de codice pour ouvrir de selectionner le fichier importer
 
         ' débute import
@@ -1011,7 +1011,7 @@ Public Class frmImportE2
         End If
     End Function
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmImportE2_Load(sender As Object, e As EventArgs) Handles Me.Load
 
     End Sub
 

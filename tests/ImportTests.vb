@@ -110,8 +110,8 @@ Public Class ImportTests
         Run(Sub() Main.ImportaSatellitiToolStripMenuItem.PerformClick(),
             Sub(f)
                 Dim window = CType(f, frmImport)
-                Assert.Equal({"Astra 19.2E", "Hotbird 13.0E"}, window.lvSaltelliti.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
-                For Each item As ListViewItem In window.lvSaltelliti.Items
+                Assert.Equal({"Astra 19.2E", "Hotbird 13.0E"}, window.lvSatelliti.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
+                For Each item As ListViewItem In window.lvSatelliti.Items
                     item.Checked = True
                 Next
                 window.btImporta.PerformClick()
@@ -135,7 +135,7 @@ Public Class ImportTests
         Serving(Data("www"), Sub() WithCommentedScanFile(Sub() Run(Sub() form.ImportaSatellitiToolStripMenuItem.PerformClick(),
                                                                    Sub(f)
                                                                        Dim window = CType(f, frmImport)
-                                                                       window.lvSaltelliti.Items(0).Checked = True
+                                                                       window.lvSatelliti.Items(0).Checked = True
                                                                        window.btImporta.PerformClick()
                                                                        window.btAnnulla.PerformClick()
                                                                    End Sub,
