@@ -26,7 +26,7 @@ Partial Public Class DB_Editor
     End Sub
 
     Private Sub TabelleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TabelleToolStripMenuItem.Click
-        Dim frm As New frnTabella
+        Dim frm As New frmTabella
         frm.Show()
     End Sub
 

@@ -56,7 +56,7 @@ Public Class MainWindowTests
         OpenSample()
         Run(Sub()
                 Main.TabelleToolStripMenuItem.PerformClick()
-                Dim viewer = Application.OpenForms.OfType(Of frnTabella)().Single()
+                Dim viewer = Application.OpenForms.OfType(Of frmTabella)().Single()
                 Assert.Equal(tb_channels.Count, viewer.DataGridView7.RowCount)
                 viewer.Close()
             End Sub)
@@ -64,7 +64,7 @@ Public Class MainWindowTests
         tb_importchannel.Add(New importchannel With {.Audio_pid = New List(Of Integer) From {650, 651}, .Audio_lang = New List(Of String) From {"ita", "eng"}})
         Run(Sub()
                 Main.TabelleToolStripMenuItem.PerformClick()
-                Dim viewer = Application.OpenForms.OfType(Of frnTabella)().Single()
+                Dim viewer = Application.OpenForms.OfType(Of frmTabella)().Single()
                 viewer.TabControl1.SelectedIndex = 1
                 Application.DoEvents()
                 Assert.Equal({"650 - 651 - ", "ita - eng - "}, {viewer.DataGridView11(0, 0).FormattedValue, viewer.DataGridView11(1, 0).FormattedValue})

@@ -1,7 +1,7 @@
 Imports System.Text
 
-Public Class frnTabella
-    Private Sub frnTabella_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+Public Class frmTabella
+    Private Sub frmTabella_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DataGridView1.DataSource = tb_dvbmuxes_dtt
         DataGridView2.DataSource = tb_dvbmuxes_sat
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frnTabella
+Partial Class frmTabella
     Inherits System.Windows.Forms.Form
 
     'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
@@ -1308,14 +1308,14 @@ Partial Class frnTabella
         Me.Column2.HeaderText = "Column2"
         Me.Column2.Name = "Column2"
         '
-        'frnTabella
+        'frmTabella
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1256, 669)
         Me.Controls.Add(Me.TabControl1)
-        Me.Name = "frnTabella"
-        Me.Text = "frnTabella"
+        Me.Name = "frmTabella"
+        Me.Text = "frmTabella"
         Me.Panel1.ResumeLayout(False)
         Me.SplitContainer1.Panel1.ResumeLayout(False)
         Me.SplitContainer1.Panel2.ResumeLayout(False)
