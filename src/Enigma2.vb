@@ -8,10 +8,6 @@ Module Enigma2
     ''' </summary>
     Dim idPreferiti As Integer = 0
     Dim idBouquet As Integer = 0
-    ''' <summary>
-    ''' Scratch value that holds a terrestrial frequency before it is divided by 1000.
-    ''' </summary>
-    Public wCampoSingle As Double = 0
 
     Public dvbadapterSAT As String = ""
     Public dvbadapterDTT As String = ""
@@ -80,41 +76,29 @@ Module Enigma2
                     ' The namespace is upper-cased and left-padded to 8 chars, for example
                     ' "c00000" becomes "00C00000". Services and bouquet entries are padded the
                     ' same way, so the three can be matched as strings.
-                    Dim ns = pName(0).ToUpper.PadLeft(8, "0")
-                    ts.NameSpaces = ns
-                    Dim tsid As Integer
-                    Integer.TryParse(pName(1), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, tsid)
-                    ts.TID = tsid
+                    ts.NameSpaces = pName(0).ToUpper.PadLeft(8, "0")
+                    Integer.TryParse(pName(1), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, ts.TID)
 
-                    Dim netid As Integer
-                    Integer.TryParse(pName(2), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, netid)
-                    ts.NID = netid
+                    Integer.TryParse(pName(2), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, ts.NID)
 
                     Dim info1 = info(1).Split(" ")
                     ' A line tagged "sss" leaves every tuning field unset. Every other type needs
                     ' at least 6 parameters (index 5 is inversion).
                     If info1(0) <> "sss" Then
                         Dim parm = info1(1).Split(":")
-                        Dim Frequenza As Integer = parm(0)
-                        ts.frequency = Frequenza
-                        Dim Symbolrate As Integer = parm(1)
-                        ts.SymRate = Symbolrate
-                        Dim Polarization As Integer = parm(2)
-                        ts.Polarization = Polarization
-                        Dim fec As Integer = parm(3)
-                        ts.FEC = fec
+                        ts.frequency = parm(0)
+                        ts.SymRate = parm(1)
+                        ts.Polarization = parm(2)
+                        ts.FEC = parm(3)
                         ts.StandardDVB = info1(0)
                         ' Only "s" reads an orbital position from parm(4). "t", "c" and "d" store
                         ' the fixed values 8888, 7777 and 6666 in satPos.
                         If info1(0) = "s" Then
-                            Dim Orbital_position As Integer
-                            Orbital_position = parm(4)
-                            ts.satPos = Orbital_position
+                            ts.satPos = parm(4)
                         ElseIf info1(0) = "t" Then
                             Dim Freq_Frequency As Integer = 8888
-                            wCampoSingle = ts.frequency
                             ' Truncating division. For example, 474000000 becomes 474000.
-                            ts.frequency = CInt(Fix(wCampoSingle / 1000))
+                            ts.frequency = CInt(Fix(ts.frequency / 1000))
                             ts.satPos = Freq_Frequency
                         End If
                         If info1(0) = "c" Then
@@ -127,8 +111,7 @@ Module Enigma2
                             ts.satPos = Freq_DTMB
                         End If
 
-                        Dim inversion As Integer = parm(5)
-                        ts.Inversion = inversion
+                        ts.Inversion = parm(5)
 
                         ' In version 4 the fields are flags(6), system(7), modulation(8),
                         ' roll-off(9), pilot(10), input stream id(11), pls code(12) and pls
@@ -137,110 +120,65 @@ Module Enigma2
                         ' output on failure.
                         If servicetype = 4 Then
                             If parm.Length > 6 Then
-                                Dim sys = parm(6)
-                                Dim TrasponderFlag As Integer = -1
-                                Integer.TryParse(sys, TrasponderFlag)
-                                ts.TrasponderFlag = TrasponderFlag
+                                Integer.TryParse(parm(6), ts.TrasponderFlag)
                             End If
 
                             If parm.Length > 7 Then
-                                Dim sys = parm(7)
-                                Dim StandardTrasm As Integer = 0
-                                Integer.TryParse(sys, StandardTrasm)
-                                ts.StandardTrasm = StandardTrasm
+                                Integer.TryParse(parm(7), ts.StandardTrasm)
                             End If
 
                             If parm.Length > 8 Then
-                                Dim strModulation = parm(8)
-                                Dim Modulation As Integer = 0
-                                Integer.TryParse(strModulation, Modulation)
-                                ts.Modulation = Modulation
+                                Integer.TryParse(parm(8), ts.Modulation)
                             End If
 
                             If parm.Length > 9 Then
-                                Dim RollOff = parm(9)
-                                Dim rollOf As Integer = -1
-                                Integer.TryParse(RollOff, rollOf)
-                                ts.RollOff = rollOf
+                                Integer.TryParse(parm(9), ts.RollOff)
                             End If
 
                             If parm.Length > 10 Then
-                                Dim pilot = parm(10)
-                                Dim pil As Integer = -1
-                                Integer.TryParse(pilot, pil)
-                                ts.pilot = pil
+                                Integer.TryParse(parm(10), ts.pilot)
                             End If
 
                             If parm.Length > 11 Then
-                                Dim strInput_stream_id = parm(11)
-                                Dim input_stream_id As Integer = -1
-                                Integer.TryParse(strInput_stream_id, input_stream_id)
-                                ts.input_stream_id = input_stream_id
+                                Integer.TryParse(parm(11), ts.input_stream_id)
                             End If
 
                             If parm.Length > 12 Then
-                                Dim strpls_code = parm(12)
-                                Dim pls_code As Integer = -1
-                                Integer.TryParse(strpls_code, pls_code)
-                                ts.pls_code = pls_code
+                                Integer.TryParse(parm(12), ts.pls_code)
                             End If
 
                             If parm.Length > 13 Then
-                                Dim strpls_mode = parm(13)
-                                Dim pls_mode As Integer = -1
-                                Integer.TryParse(strpls_mode, pls_mode)
-                                ts.pls_mode = pls_mode
+                                Integer.TryParse(parm(13), ts.pls_mode)
                             End If
                         Else
                             ' Version 3 layout: system(6), modulation(7), roll-off(8), pilot(9).
                             ' Indices 11 to 13 are read at the same positions as in version 4, and
                             ' index 10 is not read.
                             If parm.Length > 6 Then
-                                Dim sys = parm(6)
-                                Dim StandardTrasm As Integer = 0
-                                Integer.TryParse(sys, StandardTrasm)
-                                ts.StandardTrasm = StandardTrasm
+                                Integer.TryParse(parm(6), ts.StandardTrasm)
                             End If
                             If parm.Length > 7 Then
-                                Dim strModulation = parm(7)
-                                Dim Modulation As Integer = 0
-                                Integer.TryParse(strModulation, Modulation)
-                                ts.Modulation = Modulation
+                                Integer.TryParse(parm(7), ts.Modulation)
                             End If
 
                             If parm.Length > 8 Then
-                                Dim RollOff = parm(8)
-                                Dim rollOf As Integer = -1
-                                Integer.TryParse(RollOff, rollOf)
-                                ts.RollOff = rollOf
+                                Integer.TryParse(parm(8), ts.RollOff)
                             End If
 
                             If parm.Length > 9 Then
-                                Dim pilot = parm(9)
-                                Dim pil As Integer = -1
-                                Integer.TryParse(pilot, pil)
-                                ts.pilot = pil
+                                Integer.TryParse(parm(9), ts.pilot)
                             End If
 
                             If parm.Length > 11 Then
-                                Dim strInput_stream_id = parm(11)
-                                Dim input_stream_id As Integer = -1
-                                Integer.TryParse(strInput_stream_id, input_stream_id)
-                                ts.input_stream_id = input_stream_id
+                                Integer.TryParse(parm(11), ts.input_stream_id)
                             End If
 
                             If parm.Length > 12 Then
-                                Dim strpls_code = parm(12)
-                                Dim pls_code As Integer = -1
-                                Integer.TryParse(strpls_code, pls_code)
-                                ts.pls_code = pls_code
+                                Integer.TryParse(parm(12), ts.pls_code)
                             End If
 
                             If parm.Length > 13 Then
-                                Dim strpls_mode = parm(13)
-                                Dim pls_mode As Integer = -1
-                                Integer.TryParse(strpls_mode, pls_mode)
-                                ts.pls_mode = pls_mode
+                                Integer.TryParse(parm(13), ts.pls_mode)
                             End If
                         End If
 
@@ -250,17 +188,12 @@ Module Enigma2
                     ' frequency is divided only once. For "t", SymRate holds the bandwidth value.
                     If info1(0) = "t" Then
                         Dim parm = info1(1).Split(":")
-                        wCampoSingle = CInt(parm(0))
-                        ts.frequency = CInt(Fix(wCampoSingle / 1000))
+                        ts.frequency = CInt(Fix(CInt(parm(0)) / 1000))
 
-                        Dim LarghezzaBanda As Integer = parm(1)
-                        ts.SymRate = LarghezzaBanda
-                        Dim Polarization As Integer = parm(2)
-                        ts.Polarization = Polarization
-                        Dim fec As Integer = parm(3)
-                        ts.FEC = fec
-                        Dim inversion As Integer = parm(5)
-                        ts.Inversion = inversion
+                        ts.SymRate = parm(1)
+                        ts.Polarization = parm(2)
+                        ts.FEC = parm(3)
+                        ts.Inversion = parm(5)
                     End If
 
                     ' If Add throws, the row is skipped and id is not advanced, so ids stay
@@ -305,27 +238,21 @@ Module Enigma2
                 Dim servizio() As String = collSer(indice).Split(":")
                 Dim SID As Integer
                 Integer.TryParse(servizio(0), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, SID)
-                Dim tsid = servizio(1).ToUpper.PadLeft(8, "0")
+                Dim namespaces = servizio(1).ToUpper.PadLeft(8, "0")
 
                 Dim tid As Integer
-                Integer.TryParse(servizio(2).ToString(), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, tid)
+                Integer.TryParse(servizio(2), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, tid)
                 Dim netId As Integer
-                Integer.TryParse(servizio(3).ToString(), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, netId)
+                Integer.TryParse(servizio(3), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, netId)
 
                 ser = New E2_Service
-                ser.NameSpaces = tsid
+                ser.NameSpaces = namespaces
                 ser.SID = SID
                 ser.NID = netId
                 ser.TID = tid
 
-                Dim strSertvicetype = servizio(4)
-                Dim serType As Integer = 0
-                Integer.TryParse(strSertvicetype, serType)
-                ser.Servicetype = serType
-
-                Dim servNumber As Integer
-                Integer.TryParse(servizio(5), servNumber)
-                ser.ServiceNumber = servNumber
+                Integer.TryParse(servizio(4), ser.Servicetype)
+                Integer.TryParse(servizio(5), ser.ServiceNumber)
 
                 Dim namSer As String = collSer(indice + 1)
                 ' Names are made unique by appending dots. For example, a second "News" becomes
@@ -346,8 +273,7 @@ Module Enigma2
                     System.Windows.Forms.Application.DoEvents()
 
                     If param.StartsWith("p:") Then
-                        Dim provider = param.Remove(0, 2)
-                        ser.Provider = provider
+                        ser.Provider = param.Remove(0, 2)
                     End If
                     If param.StartsWith("c:") Then
                         Dim cpid = param.Remove(0, 2)
@@ -400,24 +326,19 @@ Module Enigma2
                         ' set to True here.
                         Integer.TryParse(cFlag, Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, Flag)
                         If (Flag And 1) = 1 Then
-                            Dim bNoSDT As Boolean = True
-                            ser.bNoSDT = bNoSDT
+                            ser.bNoSDT = True
                         End If
                         If (Flag And 2) = 2 Then
-                            Dim bskip As Boolean = True
-                            ser.bskip = bskip
+                            ser.bskip = True
                         End If
                         If (Flag And 4) = 4 Then
-                            Dim bNoPMT As Boolean = True
-                            ser.bNoPMT = bNoPMT
+                            ser.bNoPMT = True
                         End If
                         If (Flag And 8) = 8 Then
-                            Dim blocked As Boolean = True
-                            ser.blocked = blocked
+                            ser.blocked = True
                         End If
                         If (Flag And 64) = 64 Then
-                            Dim bNew As Boolean = True
-                            ser.bNew = bNew
+                            ser.bNew = True
                         End If
                         ser.Flags = Flag
                     End If
@@ -502,7 +423,6 @@ Module Enigma2
             Dim FavoriteType = 0
             Dim favID = 0
             Dim StrNameBouquet As String = String.Empty
-            Dim tmp As String = String.Empty
             For Each Linea As String In strBouquet
 
                 preferito = New E2_Preferiti
@@ -534,24 +454,15 @@ Module Enigma2
                     End If
                     preferito.IdentService = strIndetService
 
-                    Dim strTipoService As Integer
-                    Integer.TryParse(strbou(2), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, strTipoService)
-                    preferito.ServiceType = strTipoService
+                    Integer.TryParse(strbou(2), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, preferito.ServiceType)
 
-                    Dim sid As Integer
-                    Integer.TryParse(strbou(3), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, sid)
-                    preferito.SID = sid
+                    Integer.TryParse(strbou(3), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, preferito.SID)
 
-                    Dim tsid As Integer
-                    Integer.TryParse(strbou(4), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, tsid)
-                    preferito.TID = tsid
+                    Integer.TryParse(strbou(4), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, preferito.TID)
 
-                    Dim nid As Integer
-                    Integer.TryParse(strbou(5), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, nid)
-                    preferito.NID = nid
+                    Integer.TryParse(strbou(5), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, preferito.NID)
 
-                    Dim namespaces = strbou(6).ToUpper.PadLeft(8, "0")
-                    preferito.NameSpaces = namespaces
+                    preferito.NameSpaces = strbou(6).ToUpper.PadLeft(8, "0")
 
                     preferito.BouquetName = StrNameBouquet
 
