@@ -39,7 +39,7 @@ Partial Public Class DB_Editor
                 myItem.Font = New Font("Segoe UI Semibold", 9, FontStyle.Bold)
                 ' Only the item equal to the saved language is checked and gets image 14. Every
                 ' other item gets image 2.
-                If Module1.info_setting.lingua = sFile Then
+                If DatabaseTV.info_setting.lingua = sFile Then
                     myItem.Checked = True
                     myItem.Image = ImageList2.Images(14)
                 Else
@@ -61,58 +61,58 @@ Partial Public Class DB_Editor
     ''' Traduzione oggetti
     ''' </summary>
     Sub ImpostaLingua()
-        Label2.Text = CercaTraduzione("01-001", Module1.info_setting.lingua)
-        olvchannel.Text = CercaTraduzione("01-002", Module1.info_setting.lingua)
-        olvstatus_listacanali.Text = CercaTraduzione("01-003", Module1.info_setting.lingua)
-        olvfrequency.Text = CercaTraduzione("01-004", Module1.info_setting.lingua)
-        olvpossat.Text = CercaTraduzione("01-005", Module1.info_setting.lingua)
-        olvsid.Text = CercaTraduzione("01-006", Module1.info_setting.lingua)
-        csmCanali_Aggiungi.Text = CercaTraduzione("01-007", Module1.info_setting.lingua)
-        csmCanali_Cerca.Text = CercaTraduzione("01-008", Module1.info_setting.lingua)
-        olvgruppo.Text = CercaTraduzione("01-009", Module1.info_setting.lingua)
-        csmGroup_inserisci.Text = CercaTraduzione("01-010", Module1.info_setting.lingua)
-        csmGroup_cancella.Text = CercaTraduzione("01-011", Module1.info_setting.lingua)
-        csmGroup_modifica.Text = CercaTraduzione("01-012", Module1.info_setting.lingua)
-        Label3.Text = CercaTraduzione("01-013", Module1.info_setting.lingua)
-        lblListacanalipreferiti.Text = CercaTraduzione("01-014", Module1.info_setting.lingua)
+        Label2.Text = CercaTraduzione("01-001", DatabaseTV.info_setting.lingua)
+        olvchannel.Text = CercaTraduzione("01-002", DatabaseTV.info_setting.lingua)
+        olvstatus_listacanali.Text = CercaTraduzione("01-003", DatabaseTV.info_setting.lingua)
+        olvfrequency.Text = CercaTraduzione("01-004", DatabaseTV.info_setting.lingua)
+        olvpossat.Text = CercaTraduzione("01-005", DatabaseTV.info_setting.lingua)
+        olvsid.Text = CercaTraduzione("01-006", DatabaseTV.info_setting.lingua)
+        csmCanali_Aggiungi.Text = CercaTraduzione("01-007", DatabaseTV.info_setting.lingua)
+        csmCanali_Cerca.Text = CercaTraduzione("01-008", DatabaseTV.info_setting.lingua)
+        olvgruppo.Text = CercaTraduzione("01-009", DatabaseTV.info_setting.lingua)
+        csmGroup_inserisci.Text = CercaTraduzione("01-010", DatabaseTV.info_setting.lingua)
+        csmGroup_cancella.Text = CercaTraduzione("01-011", DatabaseTV.info_setting.lingua)
+        csmGroup_modifica.Text = CercaTraduzione("01-012", DatabaseTV.info_setting.lingua)
+        Label3.Text = CercaTraduzione("01-013", DatabaseTV.info_setting.lingua)
+        lblListacanalipreferiti.Text = CercaTraduzione("01-014", DatabaseTV.info_setting.lingua)
         ' The favourites name column reuses key 01-002, so it always shows the same heading as the
         ' channel column.
-        olvNome.Text = CercaTraduzione("01-002", Module1.info_setting.lingua)
-        olvstatus_listapreferiti.Text = CercaTraduzione("01-016", Module1.info_setting.lingua)
-        csmPreferiti_Cancella.Text = CercaTraduzione("01-017", Module1.info_setting.lingua)
-        csmPreferiti_Copia.Text = CercaTraduzione("01-018", Module1.info_setting.lingua)
-        csmPreferiti_Taglia.Text = CercaTraduzione("01-019", Module1.info_setting.lingua)
-        csmPreferiti_Incolla.Text = CercaTraduzione("01-020", Module1.info_setting.lingua)
-        csmCanali_hide.Text = CercaTraduzione("01-021", Module1.info_setting.lingua)
-        csmCanali_hide_ON.Text = CercaTraduzione("01-022", Module1.info_setting.lingua)
-        csmCanali_hide_OFF.Text = CercaTraduzione("01-023", Module1.info_setting.lingua)
-        csmCanali_lock.Text = CercaTraduzione("01-024", Module1.info_setting.lingua)
+        olvNome.Text = CercaTraduzione("01-002", DatabaseTV.info_setting.lingua)
+        olvstatus_listapreferiti.Text = CercaTraduzione("01-016", DatabaseTV.info_setting.lingua)
+        csmPreferiti_Cancella.Text = CercaTraduzione("01-017", DatabaseTV.info_setting.lingua)
+        csmPreferiti_Copia.Text = CercaTraduzione("01-018", DatabaseTV.info_setting.lingua)
+        csmPreferiti_Taglia.Text = CercaTraduzione("01-019", DatabaseTV.info_setting.lingua)
+        csmPreferiti_Incolla.Text = CercaTraduzione("01-020", DatabaseTV.info_setting.lingua)
+        csmCanali_hide.Text = CercaTraduzione("01-021", DatabaseTV.info_setting.lingua)
+        csmCanali_hide_ON.Text = CercaTraduzione("01-022", DatabaseTV.info_setting.lingua)
+        csmCanali_hide_OFF.Text = CercaTraduzione("01-023", DatabaseTV.info_setting.lingua)
+        csmCanali_lock.Text = CercaTraduzione("01-024", DatabaseTV.info_setting.lingua)
         ' Lock ON/OFF reuse keys 01-022 and 01-023, so they read the same as hide ON/OFF.
-        csmCanali_lock_ON.Text = CercaTraduzione("01-022", Module1.info_setting.lingua)
-        csmCanali_lock_OFF.Text = CercaTraduzione("01-023", Module1.info_setting.lingua)
-        FileStripMenuItem.Text = CercaTraduzione("01-027", Module1.info_setting.lingua)
-        ApriStripMenuItem.Text = CercaTraduzione("01-028", Module1.info_setting.lingua)
-        SalvaStripMenuItem.Text = CercaTraduzione("01-029", Module1.info_setting.lingua)
-        ExitStripMenuItem.Text = CercaTraduzione("01-030", Module1.info_setting.lingua)
-        StrumentiToolStripMenuItem.Text = CercaTraduzione("01-031", Module1.info_setting.lingua)
-        ImportaGruppiDaE2ToolStripMenuItem.Text = CercaTraduzione("01-032", Module1.info_setting.lingua)
-        ImportaSettingsE2ToolStripMenuItem.Text = CercaTraduzione("01-052", Module1.info_setting.lingua)
-        InfoStripMenuItem.Text = CercaTraduzione("01-033", Module1.info_setting.lingua)
+        csmCanali_lock_ON.Text = CercaTraduzione("01-022", DatabaseTV.info_setting.lingua)
+        csmCanali_lock_OFF.Text = CercaTraduzione("01-023", DatabaseTV.info_setting.lingua)
+        FileStripMenuItem.Text = CercaTraduzione("01-027", DatabaseTV.info_setting.lingua)
+        ApriStripMenuItem.Text = CercaTraduzione("01-028", DatabaseTV.info_setting.lingua)
+        SalvaStripMenuItem.Text = CercaTraduzione("01-029", DatabaseTV.info_setting.lingua)
+        ExitStripMenuItem.Text = CercaTraduzione("01-030", DatabaseTV.info_setting.lingua)
+        StrumentiToolStripMenuItem.Text = CercaTraduzione("01-031", DatabaseTV.info_setting.lingua)
+        ImportaGruppiDaE2ToolStripMenuItem.Text = CercaTraduzione("01-032", DatabaseTV.info_setting.lingua)
+        ImportaSettingsE2ToolStripMenuItem.Text = CercaTraduzione("01-052", DatabaseTV.info_setting.lingua)
+        InfoStripMenuItem.Text = CercaTraduzione("01-033", DatabaseTV.info_setting.lingua)
         ' Label1 reuses key 01-005, the same text as the satellite position column.
-        Label1.Text = CercaTraduzione("01-005", Module1.info_setting.lingua)
-        chkdati.Text = CercaTraduzione("01-035", Module1.info_setting.lingua)
-        chkradio.Text = CercaTraduzione("01-036", Module1.info_setting.lingua)
-        chktv.Text = CercaTraduzione("01-037", Module1.info_setting.lingua)
-        LinguaToolStripMenuItem.Text = CercaTraduzione("01-038", Module1.info_setting.lingua)
-        ImportaSatellitiToolStripMenuItem.Text = CercaTraduzione("03-003", Module1.info_setting.lingua)
-        Me.Text = CercaTraduzione("01-039", Module1.info_setting.lingua) & " " & My.Application.Info.Version.ToString()
+        Label1.Text = CercaTraduzione("01-005", DatabaseTV.info_setting.lingua)
+        chkdati.Text = CercaTraduzione("01-035", DatabaseTV.info_setting.lingua)
+        chkradio.Text = CercaTraduzione("01-036", DatabaseTV.info_setting.lingua)
+        chktv.Text = CercaTraduzione("01-037", DatabaseTV.info_setting.lingua)
+        LinguaToolStripMenuItem.Text = CercaTraduzione("01-038", DatabaseTV.info_setting.lingua)
+        ImportaSatellitiToolStripMenuItem.Text = CercaTraduzione("03-003", DatabaseTV.info_setting.lingua)
+        Me.Text = CercaTraduzione("01-039", DatabaseTV.info_setting.lingua) & " " & My.Application.Info.Version.ToString()
         ' This runs after the earlier assignment from 01-014, so the label shows the 01-051 text.
-        lblListacanalipreferiti.Text = CercaTraduzione("01-051", Module1.info_setting.lingua)
+        lblListacanalipreferiti.Text = CercaTraduzione("01-051", DatabaseTV.info_setting.lingua)
         ' The first entry is replaced with a translated entry whose value is 999. The new entry is
         ' inserted first, which moves the old one to index 1 before it is removed. An empty list
         ' is left untouched.
         If cbSatelliti.Items.Count > 0 Then
-            cbSatelliti.Items.Insert(0, New DictionaryEntry(CercaTraduzione("01-050", Module1.info_setting.lingua), 999))
+            cbSatelliti.Items.Insert(0, New DictionaryEntry(CercaTraduzione("01-050", DatabaseTV.info_setting.lingua), 999))
             cbSatelliti.Items.RemoveAt(1)
             cbSatelliti.SelectedIndex = 0
         End If
@@ -195,7 +195,7 @@ Partial Public Class DB_Editor
             CreateTarGZ(sfilename, pathBase)
             Cursor = Cursors.Default
             DisplayWait(False)
-            MsgBox(CercaTraduzione("01-040", Module1.info_setting.lingua), vbInformation, CercaTraduzione("01-029", Module1.info_setting.lingua))
+            MsgBox(CercaTraduzione("01-040", DatabaseTV.info_setting.lingua), vbInformation, CercaTraduzione("01-029", DatabaseTV.info_setting.lingua))
         End If
     End Sub
     ''' <summary>
@@ -419,7 +419,7 @@ Partial Public Class DB_Editor
         If e.SourceListView.Name = objGruppi.Name Or e.SourceListView.Name = objPreferiti.Name Then
             e.Effect = DragDropEffects.None
             ' The blank lines around the text pad the billboard message.
-            e.InfoMessage = " " & vbLf & CercaTraduzione("01-041", Module1.info_setting.lingua) & vbLf & " "
+            e.InfoMessage = " " & vbLf & CercaTraduzione("01-041", DatabaseTV.info_setting.lingua) & vbLf & " "
             e.Handled = True
         End If
     End Sub
@@ -431,7 +431,7 @@ Partial Public Class DB_Editor
         ' menu.
         If e.SourceListView.Name = objListaCanali.Name Or e.SourceListView.Name = objPreferiti.Name Then
             e.Effect = DragDropEffects.None
-            e.InfoMessage = " " & vbLf & CercaTraduzione("01-041", Module1.info_setting.lingua) & vbLf & " "
+            e.InfoMessage = " " & vbLf & CercaTraduzione("01-041", DatabaseTV.info_setting.lingua) & vbLf & " "
             e.Handled = True
         End If
     End Sub
@@ -443,7 +443,7 @@ Partial Public Class DB_Editor
         ' favourites are still allowed.
         If e.SourceListView.Name = objGruppi.Name Then
             e.Effect = DragDropEffects.None
-            e.InfoMessage = " " & vbLf & CercaTraduzione("01-041", Module1.info_setting.lingua) & vbLf & " "
+            e.InfoMessage = " " & vbLf & CercaTraduzione("01-041", DatabaseTV.info_setting.lingua) & vbLf & " "
             e.Handled = True
         End If
     End Sub

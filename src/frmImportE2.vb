@@ -26,10 +26,10 @@ Public Class frmImportE2
         ' This call is required by the designer.
         InitializeComponent()
 
-        Label1.Text = Module1.CercaTraduzione("05-001", Module1.info_setting.lingua)
-        btImporta.Text = Module1.CercaTraduzione("02-004", Module1.info_setting.lingua)
-        btChiudi.Text = Module1.CercaTraduzione("02-005", Module1.info_setting.lingua)
-        Me.Text = Module1.CercaTraduzione("05-001", Module1.info_setting.lingua)
+        Label1.Text = DatabaseTV.CercaTraduzione("05-001", DatabaseTV.info_setting.lingua)
+        btImporta.Text = DatabaseTV.CercaTraduzione("02-004", DatabaseTV.info_setting.lingua)
+        btChiudi.Text = DatabaseTV.CercaTraduzione("02-005", DatabaseTV.info_setting.lingua)
+        Me.Text = DatabaseTV.CercaTraduzione("05-001", DatabaseTV.info_setting.lingua)
 
     End Sub
 
@@ -82,7 +82,7 @@ Public Class frmImportE2
         ' Bouquet files are read from the same folder as the chosen lamedb.
         Call Enigma2.ReadBouquets(IO.Path.GetDirectoryName(file_selezionato) & "/")
         Me.Cursor = Cursors.WaitCursor
-        Call Module1.PulisciTabelle()
+        Call DatabaseTV.PulisciTabelle()
         lbinfo.Items.Add(Now.ToString & " Clear tables")
 
         '-----------------------------------------
@@ -256,7 +256,7 @@ Public Class frmImportE2
                         ' LF-only line endings.
                         Dim output As String = Replace(JsonConvert.SerializeObject(channeltags, settings), vbCrLf, vbLf)
 
-                        IO.File.WriteAllText(Module1.pathBase & "/tvheadend/channeltags/" & tag.id.ToString(), output, codifica)
+                        IO.File.WriteAllText(DatabaseTV.pathBase & "/tvheadend/channeltags/" & tag.id.ToString(), output, codifica)
                     End If
                 Next
                 ' Rows commit together; leaving the Using without Commit rolls them back. Tag
@@ -360,7 +360,7 @@ Public Class frmImportE2
                             ' in dvbmuxesdtt as the transport folder for the rows that follow on
                             ' this mux.
                             dvbmuxesdtt = dvbadapterDTT & dvbmuxes_dtt_.frequency.ToString()
-                            IO.File.WriteAllText(Module1.pathBase & "/tvheadend/dvbmuxes/" & dvbadapterDTT & "/" & dvbmuxesdtt, output_dtt, codifica)
+                            IO.File.WriteAllText(DatabaseTV.pathBase & "/tvheadend/dvbmuxes/" & dvbadapterDTT & "/" & dvbmuxesdtt, output_dtt, codifica)
 
                         Else
                             ' Rows on a position whose description is empty are skipped entirely:
@@ -407,7 +407,7 @@ Public Class frmImportE2
                             ' the adapter name followed by "11767000_H_satconf_2". The same name
                             ' is reused as the transport folder for the following rows.
                             dvbmuxes = dvbadapterSAT & dvbmuxes_sat_.frequency.ToString & "_" & tb_serv.Pol & "_satconf_" & dvbmuxes_sat_.satconf
-                            IO.File.WriteAllText(Module1.pathBase & "/tvheadend/dvbmuxes/" & dvbadapterSAT & "/" & dvbmuxes, output_sat, codifica)
+                            IO.File.WriteAllText(DatabaseTV.pathBase & "/tvheadend/dvbmuxes/" & dvbadapterSAT & "/" & dvbmuxes, output_sat, codifica)
                         End If
                         freq_E2 = tb_serv.Frequence
                         pol_E2 = tb_serv.Pol

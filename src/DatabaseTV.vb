@@ -9,7 +9,7 @@ Imports Newtonsoft.Json
 ''' <summary>
 ''' Tabelle in memoria, impostazioni, traduzioni e lettura/scrittura del database TV.
 ''' </summary>
-Module Module1
+Module DatabaseTV
 
     Public info_setting As New setting_program
     ''' <summary>Cartella in cui e' estratto il database aperto.</summary>
