@@ -13,7 +13,6 @@ Public Class frmGruppi
         Me.Text = CercaTraduzione("01-032", info_setting.lingua)
     End Sub
     Private Sub frmGruppi_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Dim num_sat, num_dtt As Integer
         Dim strFile As String
         Dim dlgFile As OpenFileDialog = New OpenFileDialog
 
@@ -46,9 +45,6 @@ Public Class frmGruppi
             lvGruppi.Items.Add(x.nome, x.id)
         Next
         lvGruppi.CheckBoxes = True
-
-        num_dtt = tb_E2_service.Count
-        num_sat = tb_E2_Trasponder.Select(Function(tb1) tb1.satPos).Distinct.Count
         ' The import button stays disabled until the ItemCheck handler enables it.
         btImporta.Enabled = False
     End Sub
@@ -63,8 +59,6 @@ Public Class frmGruppi
         Dim msg As String
         Dim msgtot As String
         Dim errchan As String
-
-        Dim prefer As New E2_Preferiti
 
         numcanali = 0
         msg = ""
