@@ -208,8 +208,8 @@ Public Class frmGruppi
     Private Sub lvGruppi_ItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles lvGruppi.ItemCheck
 
         ' ItemCheck fires before the change, so CurrentValue is the old state; going from
-        ' unchecked (0) to checked adds one to numcheck.
-        If CInt(e.CurrentValue) = 0 Then
+        ' unchecked to checked adds one to numcheck.
+        If e.CurrentValue = CheckState.Unchecked Then
             numcheck += 1
         Else
             numcheck -= 1

@@ -1016,10 +1016,10 @@ Public Class frmImport
     End Sub
 
     Private Sub lvSatelliti_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles lvSatelliti.ItemCheck
-        ' ItemCheck fires before the state changes, so a CurrentValue of 0 means the item is being
+        ' ItemCheck fires before the change, so an Unchecked CurrentValue means the item is being
         ' checked. Any change to the selection disables compression until the next import
         ' finishes.
-        If e.CurrentValue = 0 Then
+        If e.CurrentValue = CheckState.Unchecked Then
             numcheck += 1
         Else
             numcheck -= 1
