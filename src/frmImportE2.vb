@@ -40,7 +40,7 @@ Public Class frmImportE2
     Private Sub btImporta_Click(sender As Object, e As EventArgs) Handles btImporta.Click
         Dim netconfs_E2 As String = ""
         Dim channeltag_E2 As String = 0
-        Dim group_E2 As Integer = -1
+        Dim pos_E2 As Integer = -1
         Dim freq_E2 As Integer = -1
         Dim pol_E2 As String = ""
         Dim id_dvbconf As Integer = 0
@@ -308,14 +308,14 @@ Public Class frmImportE2
                 ' input would split one mux into many.
                 For Each tb_serv As importchannel In tb_serv_sort
                     'scrive dvbsatconf--------------------------------------------------------------
-                    If tb_serv.Pos <> group_E2 Then
+                    If tb_serv.Pos <> pos_E2 Then
                         id_dvbconf += 1
                         netconfs_E2 = tb_satelliti.Find(Function(f) f.pos = tb_serv.Pos).Descrizione
                         ' The satellite tag is found by description. Satellite tags precede
                         ' bouquet tags in tb_channeltags, so a bouquet with the same name is not
                         ' picked here.
                         channeltag_E2 = tb_channeltags.Find(Function(f) f.name = netconfs_E2).id
-                        group_E2 = tb_serv.Pos
+                        pos_E2 = tb_serv.Pos
                         freq_E2 = -1
 
                     End If
@@ -658,36 +658,36 @@ Public Class frmImportE2
                                Select tb1.satconf, tb1.netconfs).Distinct()
 
 
-            Dim channeltags_grp As New dvbsatconf
-            channeltags_grp.id = tb_dvbsat.satconf
-            channeltags_grp.port = 0
-            channeltags_grp.name = "dvb-s_" & tb_dvbsat.netconfs
-            channeltags_grp.satname = tb_dvbsat.netconfs
-            channeltags_grp.comment = tb_dvbsat.netconfs
-            channeltags_grp.lnb = "Unicable(9750-10600)"
-            channeltags_grp.lnbpwr = 1
-            channeltags_grp._22khz = 0
+            Dim dvbsatconf_ As New dvbsatconf
+            dvbsatconf_.id = tb_dvbsat.satconf
+            dvbsatconf_.port = 0
+            dvbsatconf_.name = "dvb-s_" & tb_dvbsat.netconfs
+            dvbsatconf_.satname = tb_dvbsat.netconfs
+            dvbsatconf_.comment = tb_dvbsat.netconfs
+            dvbsatconf_.lnb = "Unicable(9750-10600)"
+            dvbsatconf_.lnbpwr = 1
+            dvbsatconf_._22khz = 0
             ' Takes the position of the first satellite with this description.
-            channeltags_grp.longitude = tb_satelliti.Find(Function(f) f.Descrizione = tb_dvbsat.netconfs).pos 'pos  
-            channeltags_grp.diseqc_mode = 0
-            channeltags_grp.position = 999
-            channeltags_grp.pseudo = 0
-            channeltags_grp.usermode = 257
-            channeltags_grp.motor = 0
-            channeltags_grp.clone = 0
-            channeltags_grp.swlegacy = 0
+            dvbsatconf_.longitude = tb_satelliti.Find(Function(f) f.Descrizione = tb_dvbsat.netconfs).pos 'pos  
+            dvbsatconf_.diseqc_mode = 0
+            dvbsatconf_.position = 999
+            dvbsatconf_.pseudo = 0
+            dvbsatconf_.usermode = 257
+            dvbsatconf_.motor = 0
+            dvbsatconf_.clone = 0
+            dvbsatconf_.swlegacy = 0
             'create file 
 
             Dim settings_sat As New JsonSerializerSettings()
             settings_sat.NullValueHandling = NullValueHandling.Ignore
             settings_sat.Formatting = Formatting.Indented
-            Dim output_sat As String = JsonConvert.SerializeObject(channeltags_grp, settings_sat)
+            Dim output_sat As String = JsonConvert.SerializeObject(dvbsatconf_, settings_sat)
             output_sat = Replace(output_sat, vbCrLf, vbLf)
 
             ' VB identifiers cannot start with a digit, so the property is declared as _22khz and
             ' renamed in the text. The replace applies to every "_22khz" in the JSON, including
             ' inside satellite names.
-            IO.File.WriteAllText(pathBase & "/tvheadend/dvbsatconf/" & dvbadapterSAT & "/" & channeltags_grp.id.ToString(), Replace(output_sat, "_22khz", "22khz"), codifica)
+            IO.File.WriteAllText(pathBase & "/tvheadend/dvbsatconf/" & dvbadapterSAT & "/" & dvbsatconf_.id.ToString(), Replace(output_sat, "_22khz", "22khz"), codifica)
 
         Next
 
@@ -821,26 +821,26 @@ Public Class frmImportE2
             Dim importchannel As New importchannel
             importchannel.Pos = tb.tb_tras.satPos
 
-            Dim sat As Satelliti = tb_satelliti.Find(Function(f) f.pos() = tb.tb_tras.satPos())
+            Dim sat As Satelliti = tb_satelliti.Find(Function(f) f.pos = tb.tb_tras.satPos)
             If sat IsNot Nothing Then
-                importchannel.Satellite = sat.Descrizione()
+                importchannel.Satellite = sat.Descrizione
                 importchannel.PosOrbitale = "" ''
-                importchannel.Frequence = tb.tb_tras.frequency()
+                importchannel.Frequence = tb.tb_tras.frequency
                 ' Polarization 5 maps to 0, which descrPOL turns into "AUTO". Codes 0-3 index H,
                 ' V, L, R, and any other code throws.
-                importchannel.Pol = If(tb.tb_tras.Polarization() = 5, 0, wtb_E2_pol(tb.tb_tras.Polarization()))
+                importchannel.Pol = If(tb.tb_tras.Polarization = 5, 0, wtb_E2_pol(tb.tb_tras.Polarization))
 
                 importchannel.Txp = 8191 ''
                 importchannel.Beam = "" ''
                 ' 0 means DVB-S; any other value is taken as DVB-S2. The result becomes SYS_DVBS
                 ' or SYS_DVBS2 in the mux.
-                importchannel.Standard = IIf(tb.tb_tras.StandardTrasm() = 0, "DVBS", "DVBS2")
+                importchannel.Standard = IIf(tb.tb_tras.StandardTrasm = 0, "DVBS", "DVBS2")
                 ' 1 is QPSK; any other value becomes 8PSK.
-                importchannel.Modulation = If(tb.tb_tras.Modulation() = 1, "QPSK", "8PSK")
-                importchannel.SR = tb.tb_tras.SymRate()
+                importchannel.Modulation = If(tb.tb_tras.Modulation = 1, "QPSK", "8PSK")
+                importchannel.SR = tb.tb_tras.SymRate
                 ' The lamedb FEC code indexes wtb_E2_FEC, so codes 0-10 and 15 (no FEC) are
                 ' accepted and others throw.
-                importchannel.FEC = If(tb.tb_tras.FEC() = 15, "NONE", wtb_E2_FEC(tb.tb_tras.FEC()))
+                importchannel.FEC = If(tb.tb_tras.FEC = 15, "NONE", wtb_E2_FEC(tb.tb_tras.FEC))
 
                 importchannel.Network = ""
                 importchannel.bitrate = 0
@@ -849,26 +849,26 @@ Public Class frmImportE2
 
                 importchannel.Paese = "" ''
                 importchannel.Categoria = "" ''
-                importchannel.Bouquet = Trim(tb.tb_serv.Provider())
+                importchannel.Bouquet = Trim(tb.tb_serv.Provider)
                 importchannel.Codifica = "" ''
-                importchannel.SID = tb.tb_serv.SID()
+                importchannel.SID = tb.tb_serv.SID
 
                 ' -1 (no PID) becomes 8191, the MPEG-TS null packet PID. The same applies to the
                 ' audio, PCR and teletext PIDs below.
-                importchannel.VPID = If(tb.tb_serv.VideoPID() = -1, 8191, tb.tb_serv.VideoPID())
+                importchannel.VPID = If(tb.tb_serv.VideoPID = -1, 8191, tb.tb_serv.VideoPID)
 
                 Dim audiopid As New List(Of Integer)
-                audiopid.Add(If(tb.tb_serv.AudioPID() = -1, 8191, tb.tb_serv.AudioPID()))
+                audiopid.Add(If(tb.tb_serv.AudioPID = -1, 8191, tb.tb_serv.AudioPID))
 
                 importchannel.Audio_pid = audiopid
                 importchannel.Audio_type = Nothing
                 importchannel.Audio_lang = Nothing
                 importchannel.PMT = 8191 '' 
-                importchannel.PCR = If(tb.tb_serv.PCRPID() = -1, 8191, tb.tb_serv.PCRPID())
-                importchannel.TXT = If(tb.tb_serv.TeletextPID() = -1, 8191, tb.tb_serv.TeletextPID())
+                importchannel.PCR = If(tb.tb_serv.PCRPID = -1, 8191, tb.tb_serv.PCRPID)
+                importchannel.TXT = If(tb.tb_serv.TeletextPID = -1, 8191, tb.tb_serv.TeletextPID)
 
                 importchannel.aggiornamento = "" ''
-                importchannel.Nome = Trim(tb.tb_serv.NomeCanale())
+                importchannel.Nome = Trim(tb.tb_serv.NomeCanale)
 
                 ' Keeps channel names unique in this import by appending spaces. A second "Rai 1"
                 ' becomes "Rai 1 " and a third "Rai 1  ".
