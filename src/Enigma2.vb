@@ -26,17 +26,17 @@ Module Enigma2
         If lameDBVersion = "V4" Then
 
             Dim wData As String = File.ReadAllText(Path.Combine(wpath, "lamedb"), System.Text.Encoding.GetEncoding("utf-8"))
-            Dim servicetype As Integer
-            Dim DictServiceType As New Hashtable
+            Dim lamedbFormat As Integer
+            Dim serviceNames As New Hashtable
             ' The header decides the parameter layout. Version 4 has an extra field at index 6, so
             ' later fields shift by one. A file with neither header gets 0 and is read with the
             ' version 3 offsets.
             If wData.StartsWith("eDVB services /4/") Then
-                servicetype = 4
+                lamedbFormat = 4
             ElseIf wData.StartsWith("eDVB services /3/") Then
-                servicetype = 3
+                lamedbFormat = 3
             Else
-                servicetype = 0
+                lamedbFormat = 0
             End If
 
             '******************** TRANSPONDER ********************
@@ -96,10 +96,10 @@ Module Enigma2
                         If info1(0) = "s" Then
                             ts.satPos = parm(4)
                         ElseIf info1(0) = "t" Then
-                            Dim Freq_Frequency As Integer = 8888
+                            Dim Freq_Terrestrial As Integer = 8888
                             ' Truncating division. For example, 474000000 becomes 474000.
                             ts.frequency = CInt(Fix(ts.frequency / 1000))
-                            ts.satPos = Freq_Frequency
+                            ts.satPos = Freq_Terrestrial
                         End If
                         If info1(0) = "c" Then
                             Dim Freq_Cable As Integer = 7777
@@ -118,7 +118,7 @@ Module Enigma2
                         ' mode(13). A field that is absent leaves its property untouched. A field
                         ' that is present but unparsable stores 0, because TryParse overwrites its
                         ' output on failure.
-                        If servicetype = 4 Then
+                        If lamedbFormat = 4 Then
                             If parm.Length > 6 Then
                                 Integer.TryParse(parm(6), ts.TrasponderFlag)
                             End If
@@ -212,7 +212,7 @@ Module Enigma2
             '******************** CANALI ********************
             Dim ser As E2_Service
 
-            DictServiceType = New Hashtable
+            serviceNames = New Hashtable
 
             ' Service ids start at 1.
             id = 1
@@ -258,8 +258,8 @@ Module Enigma2
                 ' Names are made unique by appending dots. For example, a second "News" becomes
                 ' "News." and a third becomes "News..". The stored channel name changes with them.
                 While True
-                    If Not DictServiceType.ContainsKey(namSer) Then
-                        DictServiceType.Add(namSer, id)
+                    If Not serviceNames.ContainsKey(namSer) Then
+                        serviceNames.Add(namSer, id)
                         Exit While
                     End If
                     namSer = namSer & "."
@@ -437,22 +437,18 @@ Module Enigma2
                     ' Strips "#SERVICE ". Fields are type, flags, service type, sid, tsid and onid
                     ' (hex), then namespace.
                     Dim strbou = Linea.Remove(0, 9).Split(":")
-                    Dim StrFaType As Integer
-                    Integer.TryParse(strbou(0), StrFaType)
-                    FavoriteType = StrFaType
-                    preferito.FavoriteType = StrFaType
+                    Integer.TryParse(strbou(0), FavoriteType)
+                    preferito.FavoriteType = FavoriteType
 
-                    Dim strIndetService As Integer
-                    Integer.TryParse(strbou(1), strIndetService)
-                    favID = strIndetService
+                    Integer.TryParse(strbou(1), favID)
                     ' Only entries with flags 0 are stored. favID keeps the last flags value, so
                     ' the next #DESCRIPTION line is stored only when the preceding #SERVICE had
                     ' 64.
-                    If strIndetService <> 0 Then
+                    If favID <> 0 Then
                         Continue For
 
                     End If
-                    preferito.IdentService = strIndetService
+                    preferito.IdentService = favID
 
                     Integer.TryParse(strbou(2), Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, preferito.ServiceType)
 

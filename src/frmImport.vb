@@ -19,11 +19,11 @@ Public Class frmImport
     End Sub
 
     Private Sub frmImport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim pathimage As String = "http://satlists.example/dati/Satellitiking.txt"
-        Dim textReader As New WebClient()
-        Dim streamReader1 As IO.StreamReader
+        Dim url As String = "http://satlists.example/dati/Satellitiking.txt"
+        Dim client As New WebClient()
+        Dim reader As IO.StreamReader
         Try
-            streamReader1 = New IO.StreamReader(textReader.OpenRead(pathimage))
+            reader = New IO.StreamReader(client.OpenRead(url))
         Catch ex As Exception
             ' Without the list server the window shows the error and closes.
             MsgBox(Err.Description, MsgBoxStyle.OkOnly, "Error")
@@ -32,8 +32,8 @@ Public Class frmImport
         End Try
         Dim ogroup As String = ""
 
-        While streamReader1.EndOfStream = False
-            Dim values() As String = Split(streamReader1.ReadLine, "|")
+        While reader.EndOfStream = False
+            Dim values() As String = Split(reader.ReadLine, "|")
             ' Only a line whose group differs from the previous line adds an item, so the list
             ' must be grouped by its first field. The group value is kept as ImageKey and is later
             ' used as the file name to download.
@@ -42,8 +42,8 @@ Public Class frmImport
                 lvSatelliti.Items.Add(values(1), values(0))
             End If
         End While
-        streamReader1.Close()
-        textReader.Dispose()
+        reader.Close()
+        client.Dispose()
 
         lvSatelliti.CheckBoxes = True
 
@@ -71,13 +71,13 @@ Public Class frmImport
         btImporta.Enabled = False
         For Each item As Object In lvSatelliti.Items
             If item.checked = True Then
-                Dim pathimage As String = "http://satlists.example/dati/" & item.imagekey.ToString
-                Dim textReader As New WebClient()
-                Dim streamReader1 As New IO.StreamReader(textReader.OpenRead(pathimage))
+                Dim url As String = "http://satlists.example/dati/" & item.imagekey.ToString
+                Dim client As New WebClient()
+                Dim reader As New IO.StreamReader(client.OpenRead(url))
 
-                ReadFile(streamReader1, numrec)
-                streamReader1.Close()
-                textReader.Dispose()
+                ReadFile(reader, numrec)
+                reader.Close()
+                client.Dispose()
                 writeLog(Now.ToString + " " + item.text + " rec: " + numrec.ToString)
                 Application.DoEvents()
             End If
@@ -112,8 +112,8 @@ Public Class frmImport
     End Sub
 
     Private Sub CaricaDati()
-        Dim servicetype As String = ""
-        Dim bouquet As String = 0
+        Dim netconfs_sat As String = ""
+        Dim channeltag As String = 0
         Dim oPos As Integer = -1
         Dim oFrequency As Integer = -1
         Dim oPol As String = ""
@@ -376,8 +376,8 @@ Public Class frmImport
                         ' first tag of every channel on this position. A position with no scan file
                         ' has no description, and a new position always opens a new mux.
                         index_mux_s += 1
-                        servicetype = tb_satelliti.Find(Function(f) f.pos = tb.Pos)?.Descrizione  'descrizione policaster
-                        bouquet = If(tb_channeltags.Find(Function(f) f.name = servicetype)?.id, 0)
+                        netconfs_sat = tb_satelliti.Find(Function(f) f.pos = tb.Pos)?.Descrizione  'descrizione policaster
+                        channeltag = If(tb_channeltags.Find(Function(f) f.name = netconfs_sat)?.id, 0)
 
                         oPos = tb.Pos
                         oFrequency = -1
@@ -422,7 +422,7 @@ Public Class frmImport
                             o_mux_dtt.symbol_rate = 0
                             o_mux_dtt.bandwidth = "8MHz"
                             o_mux_dtt.constellation = "AUTO"
-                            o_mux_dtt.netconfs = servicetype
+                            o_mux_dtt.netconfs = netconfs_sat
                             tb_dvbmuxes_dtt.Add(o_mux_dtt)
 
 
@@ -441,7 +441,7 @@ Public Class frmImport
                             ' are invalid in file names, or a position with no description, skips
                             ' the whole row: no mux, transport, channel or service is written for
                             ' it.
-                            If servicetype = "" OrElse tb.Pol.IndexOfAny(IO.Path.GetInvalidFileNameChars()) >= 0 Then
+                            If netconfs_sat = "" OrElse tb.Pol.IndexOfAny(IO.Path.GetInvalidFileNameChars()) >= 0 Then
                                 Continue For
                             End If
 
@@ -467,7 +467,7 @@ Public Class frmImport
                             o_mux_sat.delivery_system = "SYS_" & tb.Standard
                             o_mux_sat.rolloff = "ROLLOFF_AUTO"
                             o_mux_sat.satconf = index_mux_s
-                            o_mux_sat.netconfs = servicetype
+                            o_mux_sat.netconfs = netconfs_sat
                             tb_dvbmuxes_sat.Add(o_mux_sat)
 
 
@@ -624,10 +624,10 @@ Public Class frmImport
                     ' The first tag and the first favourite row always come from the satellite
                     ' tag. The bouquet tag and the Scrambled or FTA tag are appended after it, and
                     ' i tracks the index of the tag just added.
-                    o_chaneltemp.tags.Add(bouquet)
+                    o_chaneltemp.tags.Add(channeltag)
                     cmd.Parameters("@number").Value = o_chaneltemp.id
                     cmd.Parameters("@name").Value = o_chaneltemp.name
-                    cmd.Parameters("@groupname").Value = servicetype
+                    cmd.Parameters("@groupname").Value = netconfs_sat
                     cmd.Parameters("@tagid").Value = o_chaneltemp.tags.Item(i)
                     cmd.ExecuteNonQuery()
                     i += 1
@@ -688,7 +688,7 @@ Public Class frmImport
                     ' mode 1 marks a service with no video PID.
                     cmdserv.Parameters("@mode").Value = IIf(tb.VPID = 0, 1, 0)
                     cmdserv.Parameters("@service_id").Value = tb.SID
-                    cmdserv.Parameters("@satinfo").Value = servicetype
+                    cmdserv.Parameters("@satinfo").Value = netconfs_sat
                     cmdserv.Parameters("@groupinfo").Value = ""
                     ' dvbadapterNum is set only when a mux is written, so rows that share a mux
                     ' keep the adapter of that mux.
