@@ -147,28 +147,28 @@ Public Class frmImportE2
         tb_channeltags.Add(channeltags_sat_)
         id_tag += 1
 
-        Dim channeltags_ftascraled As New channeltags
-        channeltags_ftascraled.name = "FTA"
-        channeltags_ftascraled.id = id_tag
-        channeltags_ftascraled.type = 7
-        channeltags_ftascraled.icon = ""
-        channeltags_ftascraled.comment = ""
-        channeltags_ftascraled.internal = 0
-        channeltags_ftascraled.titledIcon = 0
-        channeltags_ftascraled.enabled = 1
-        tb_channeltags.Add(channeltags_ftascraled)
+        Dim channeltags_fta As New channeltags
+        channeltags_fta.name = "FTA"
+        channeltags_fta.id = id_tag
+        channeltags_fta.type = 7
+        channeltags_fta.icon = ""
+        channeltags_fta.comment = ""
+        channeltags_fta.internal = 0
+        channeltags_fta.titledIcon = 0
+        channeltags_fta.enabled = 1
+        tb_channeltags.Add(channeltags_fta)
         id_tag += 1
 
-        Dim channeltags_scraled As New channeltags
-        channeltags_scraled.name = "Scrambled"
-        channeltags_scraled.id = id_tag
-        channeltags_scraled.type = 7
-        channeltags_scraled.icon = ""
-        channeltags_scraled.comment = ""
-        channeltags_scraled.internal = 0
-        channeltags_scraled.titledIcon = 0
-        channeltags_scraled.enabled = 1
-        tb_channeltags.Add(channeltags_scraled)
+        Dim channeltags_scrambled As New channeltags
+        channeltags_scrambled.name = "Scrambled"
+        channeltags_scrambled.id = id_tag
+        channeltags_scrambled.type = 7
+        channeltags_scrambled.icon = ""
+        channeltags_scrambled.comment = ""
+        channeltags_scrambled.internal = 0
+        channeltags_scrambled.titledIcon = 0
+        channeltags_scrambled.enabled = 1
+        tb_channeltags.Add(channeltags_scrambled)
         id_tag += 1
 
         'carica satelliti usati da bouquet
